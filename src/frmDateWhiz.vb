@@ -36,16 +36,16 @@ Partial Public Class frmDateWhiz
             'find appliction path/name as string
             modMiscellaneous.sStartupCurrentDirectoryPath = System.IO.Directory.GetCurrentDirectory()
             ' GetCurrentDirectory gives the working directory, which need not be the executable's
-            ' folder. Finding datewhiz.exe there is taken as proof that this is the install folder
+            ' folder. Finding DateWhiz.exe there is taken as proof that this is the install folder
             ' before looking for the help page beside it.
-            strMsg = modMiscellaneous.sStartupCurrentDirectoryPath + "\datewhiz.exe"
+            strMsg = modMiscellaneous.sStartupCurrentDirectoryPath + "\DateWhiz.exe"
 
             ExistsB = System.IO.File.Exists(strMsg)
 
 
             If ExistsB = [TRUE] Then
                 'DateWhiz exe exists
-                strMsg = modMiscellaneous.sStartupCurrentDirectoryPath + "\datewhiz.htm"
+                strMsg = modMiscellaneous.sStartupCurrentDirectoryPath + "\DateWhiz.htm"
                 ExistsB = System.IO.File.Exists(strMsg)
 
                 If ExistsB = [TRUE] Then

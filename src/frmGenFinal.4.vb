@@ -5,7 +5,7 @@ Partial Public Class frmGenFinal
     Friend WithEvents lbl42 As System.Windows.Forms.Label
     Friend WithEvents lbl41 As System.Windows.Forms.Label
 
-    Dim myLblDays As Collection
+    Dim myLblDays As New Collection
     Dim myobject As Label
 
     Private Sub lbl41_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbl41.Click

@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmGenFinal
   Inherits System.Windows.Forms.Form
 
@@ -757,5 +758,32 @@ Partial Class frmGenFinal
   End Sub
 
 #End Region
+
+  'Required by the Windows Form Designer
+  Private components As System.ComponentModel.IContainer
+
+  Friend WithEvents btnGenerateList As System.Windows.Forms.Button
+  Friend WithEvents btnBack As System.Windows.Forms.Button
+  Friend WithEvents btnForward As System.Windows.Forms.Button
+  Friend WithEvents btnClear As System.Windows.Forms.Button
+  Friend WithEvents lbl01 As System.Windows.Forms.Label
+  Friend WithEvents lbl02 As System.Windows.Forms.Label
+  Friend WithEvents lbl03 As System.Windows.Forms.Label
+  Friend WithEvents lbl04 As System.Windows.Forms.Label
+  Friend WithEvents lblDerivedMonthAndYear As System.Windows.Forms.Label
+  Friend WithEvents lblSun As System.Windows.Forms.Label
+  Friend WithEvents lblMon As System.Windows.Forms.Label
+  Friend WithEvents lblTue As System.Windows.Forms.Label
+  Friend WithEvents lblWed As System.Windows.Forms.Label
+  Friend WithEvents lblThu As System.Windows.Forms.Label
+  Friend WithEvents lblFri As System.Windows.Forms.Label
+  Friend WithEvents lblSat As System.Windows.Forms.Label
+  Friend WithEvents lblHelp As System.Windows.Forms.Label
+  Friend WithEvents Label1 As System.Windows.Forms.Label
+  Friend WithEvents Panel1 As System.Windows.Forms.Panel
+  Friend WithEvents tabControl As System.Windows.Forms.TabControl
+  Friend WithEvents tbValidate As System.Windows.Forms.TabPage
+  Friend WithEvents tbHelp As System.Windows.Forms.TabPage
+  Friend WithEvents ToolTip2 As System.Windows.Forms.ToolTip
 
 End Class
