@@ -46,7 +46,7 @@ Friend NotInheritable Class UI
         worker.Start()
         If Not worker.Join(TimeSpan.FromMinutes(2)) Then Throw New TimeoutException("The UI thread did not finish.")
         If Failure IsNot Nothing Then Failure.Throw()
-        Assert.True(Answers.Count = 0, Answers.Count & " expected dialog(s) never opened.")
+        Assert.True(Answers.Count + Replies.Count = 0, Answers.Count + Replies.Count & " expected dialog(s) never opened.")
     End Sub
 
     Private Shared Sub Fail(ByVal ex As Exception)
@@ -60,9 +60,15 @@ Friend NotInheritable Class UI
             If f.GetType().Name = "MessageBoxForm" Then
                 Seen.Add(f)
                 Messages.Add(CStr(Field(f, "msgbox_text")))
-                Dim reply As String = If(Replies.Count > 0, Replies.Dequeue(), Nothing)
-                CType(Field(f, "buttons"), Button()).First(
-                    Function(b) b IsNot Nothing AndAlso (reply Is Nothing OrElse b.Text.Replace("&", "") = reply)).PerformClick()
+                ' A box that asks takes the next reply; any other box gets its first button.
+                Dim buttons As Button() = CType(Field(f, "buttons"), Button()).Where(Function(b) b IsNot Nothing).ToArray()
+                Dim reply As String = If(buttons.Length > 1 AndAlso Replies.Count > 0, Replies.Dequeue(), buttons(0).Text.Replace("&", ""))
+                Dim chosen As Button = buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = reply)
+                If chosen Is Nothing Then
+                    Fail(New InvalidOperationException("No button " & reply & " on: " & Messages.Last()))
+                    chosen = buttons(0)
+                End If
+                chosen.PerformClick()
                 Return
             End If
             Dim fits As Boolean = Answers.Count > 0 AndAlso Answers.Peek().Fits(f)
