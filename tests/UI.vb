@@ -17,7 +17,7 @@ Friend NotInheritable Class UI
         Public Act As Action(Of Form)
     End Class
 
-    Private Shared ReadOnly Answers As New Queue(Of Answer)
+    Private Shared ReadOnly Answers As New List(Of Answer)
     Private Shared ReadOnly Replies As New Queue(Of String)
     Private Shared ReadOnly Seen As New HashSet(Of Form)
     Private Shared Failure As ExceptionDispatchInfo
@@ -65,18 +65,20 @@ Friend NotInheritable Class UI
                 Dim reply As String = If(buttons.Length > 1 AndAlso Replies.Count > 0, Replies.Dequeue(), buttons(0).Text.Replace("&", ""))
                 Dim chosen As Button = buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = reply)
                 If chosen Is Nothing Then
-                    Fail(New InvalidOperationException("No button " & reply & " on: " & Messages.Last()))
+                    Fail(New InvalidOperationException("No button " & reply & " among " & String.Join(",", buttons.Select(Function(b) b.Text)) & " on: " & Messages.Last()))
                     chosen = buttons(0)
                 End If
                 chosen.PerformClick()
                 Return
             End If
-            Dim fits As Boolean = Answers.Count > 0 AndAlso Answers.Peek().Fits(f)
-            If Not fits AndAlso Not f.Modal Then Continue For
+            ' The first answer waiting for a window of this kind takes it.
+            Dim answer As Answer = Answers.FirstOrDefault(Function(a) a.Fits(f))
+            If answer Is Nothing AndAlso Not f.Modal Then Continue For
             Seen.Add(f)
             Try
-                If Not fits Then Throw New InvalidOperationException("Unexpected window: " & f.Text)
-                Answers.Dequeue().Act(f)
+                If answer Is Nothing Then Throw New InvalidOperationException("Unexpected window: " & f.Text)
+                Answers.Remove(answer)
+                answer.Act(f)
             Catch ex As Exception
                 Fail(ex)
                 f.Close()
@@ -94,12 +96,12 @@ Friend NotInheritable Class UI
 
     ''' <summary>Hands the next window of type T, when it opens, to act.</summary>
     Public Shared Sub Expect(Of T As Form)(ByVal act As Action(Of T))
-        Answers.Enqueue(New Answer With {.Fits = Function(f) TypeOf f Is T, .Act = Sub(f) act(CType(f, T))})
+        Answers.Add(New Answer With {.Fits = Function(f) TypeOf f Is T, .Act = Sub(f) act(CType(f, T))})
     End Sub
 
     ''' <summary>Types text into the next input box and presses OK; Nothing presses Cancel.</summary>
     Public Shared Sub Type(ByVal text As String)
-        Answers.Enqueue(New Answer With {
+        Answers.Add(New Answer With {
             .Fits = Function(f) f.GetType() Is GetType(Form) AndAlso f.Controls.OfType(Of TextBox)().Any(),
             .Act = Sub(f)
                        f.Controls.OfType(Of TextBox)().Single().Text = text
@@ -109,7 +111,7 @@ Friend NotInheritable Class UI
 
     ''' <summary>Enters path in the next file dialog and presses Open or Save; Nothing presses Cancel.</summary>
     Public Shared Sub Pick(ByVal path As String)
-        Answers.Enqueue(New Answer With {
+        Answers.Add(New Answer With {
             .Fits = Function(f) f.GetType().Name = "DialogForm",
             .Act = Sub(f)
                        Dim dialog As Object = Field(f, "owner")
