@@ -183,16 +183,23 @@ Public Class ListFileTests
             ({UI.ListFile("01/02/2024", "01/01/2024"), SaveName(), "Exclusion list dates are not in ascending sequence."}),
             ({UI.ListFile("no dates here"), SaveName(), "No dates in exclusion list."})}
         For Each c In cases
-            UI.Run(Sub()
-                       modMiscellaneous.sEditListFilename = c(0)
-                       modMiscellaneous.sEditListSavename = c(1)
-                       Dim g As New frmEditGetFilename
-                       UI.Click(g.btnContinue)
-                       Assert.Equal(DialogResult.None, g.DialogResult)
-                   End Sub)
-            Assert.Contains(c(2), UI.Messages.Single())
+            Assert.Contains(c(2), Refusal(Sub()
+                                              modMiscellaneous.sEditListFilename = c(0)
+                                              modMiscellaneous.sEditListSavename = c(1)
+                                          End Sub, Function() New frmEditGetFilename().btnContinue))
         Next
     End Sub
+
+    ' Sets the file names, presses the form's Continue, checks that the form stays open, and gives the message shown.
+    Private Shared Function Refusal(ByVal setNames As Action, ByVal continueButton As Func(Of Button)) As String
+        UI.Run(Sub()
+                   setNames()
+                   Dim button As Button = continueButton()
+                   UI.Click(button)
+                   Assert.Equal(DialogResult.None, button.FindForm().DialogResult)
+               End Sub)
+        Return UI.Messages.Single()
+    End Function
 
     ' Picks the participants and the save file in frmAppend, as its buttons do, then appends.
     Private Shared Sub Append(ByVal a As frmAppend, ByVal first As String, ByVal second As String, ByVal save As String)
@@ -311,14 +318,10 @@ Public Class ListFileTests
             ({good, good, "Exclusion list file and save file names are identical.  This is invalid."}),
             ({UI.ListFile("no dates here"), SaveName(), "Exclusion list file has no dates."})}
         For Each c In cases
-            UI.Run(Sub()
-                       modMiscellaneous.sExtractionListFilename = c(0)
-                       modMiscellaneous.sExtractionListSavename = c(1)
-                       Dim g As New frmExtractGetFilenames
-                       UI.Click(g.btnContinue)
-                       Assert.Equal(DialogResult.None, g.DialogResult)
-                   End Sub)
-            Assert.Equal(c(2), UI.Messages.Single())
+            Assert.Equal(c(2), Refusal(Sub()
+                                           modMiscellaneous.sExtractionListFilename = c(0)
+                                           modMiscellaneous.sExtractionListSavename = c(1)
+                                       End Sub, Function() New frmExtractGetFilenames().btnContinue))
         Next
     End Sub
 

@@ -55,36 +55,35 @@ Friend NotInheritable Class UI
     End Sub
 
     Private Shared Sub OnIdle(ByVal sender As Object, ByVal e As EventArgs)
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If Not f.Visible OrElse Seen.Contains(f) Then Continue For
-            If f.GetType().Name = "MessageBoxForm" Then
-                Seen.Add(f)
-                Messages.Add(CStr(Field(f, "msgbox_text")))
-                ' A box that asks takes the next reply; any other box gets its first button.
-                Dim buttons As Button() = CType(Field(f, "buttons"), Button()).Where(Function(b) b IsNot Nothing).ToArray()
-                Dim reply As String = If(buttons.Length > 1 AndAlso Replies.Count > 0, Replies.Dequeue(), buttons(0).Text.Replace("&", ""))
-                Dim chosen As Button = buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = reply)
-                If chosen Is Nothing Then
-                    Fail(New InvalidOperationException("No button " & reply & " among " & String.Join(",", buttons.Select(Function(b) b.Text)) & " on: " & Messages.Last()))
-                    chosen = buttons(0)
-                End If
-                chosen.PerformClick()
-                Return
-            End If
-            ' The first answer waiting for a window of this kind takes it.
-            Dim answer As Answer = Answers.FirstOrDefault(Function(a) a.Fits(f))
-            If answer Is Nothing AndAlso Not f.Modal Then Continue For
+        ' Only the newest window is the one a user can answer.
+        Dim f As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Visible)
+        If f Is Nothing OrElse Seen.Contains(f) Then Return
+        If f.GetType().Name = "MessageBoxForm" Then
             Seen.Add(f)
-            Try
-                If answer Is Nothing Then Throw New InvalidOperationException("Unexpected window: " & f.Text)
-                Answers.Remove(answer)
-                answer.Act(f)
-            Catch ex As Exception
-                Fail(ex)
-                f.Close()
-            End Try
+            Messages.Add(CStr(Field(f, "msgbox_text")))
+            ' A box that asks takes the next reply; any other box gets its first button.
+            Dim buttons As Button() = CType(Field(f, "buttons"), Button()).Where(Function(b) b IsNot Nothing).ToArray()
+            Dim reply As String = If(buttons.Length > 1 AndAlso Replies.Count > 0, Replies.Dequeue(), buttons(0).Text.Replace("&", ""))
+            Dim chosen As Button = buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = reply)
+            If chosen Is Nothing Then
+                Fail(New InvalidOperationException("No button " & reply & " among " & String.Join(",", buttons.Select(Function(b) b.Text)) & " on: " & Messages.Last()))
+                chosen = buttons(0)
+            End If
+            chosen.PerformClick()
             Return
-        Next
+        End If
+        ' The first answer waiting for a window of this kind takes it.
+        Dim answer As Answer = Answers.FirstOrDefault(Function(a) a.Fits(f))
+        If answer Is Nothing AndAlso Not f.Modal Then Return
+        Seen.Add(f)
+        Try
+            If answer Is Nothing Then Throw New InvalidOperationException("Unexpected window: " & f.Text)
+            Answers.Remove(answer)
+            answer.Act(f)
+        Catch ex As Exception
+            Fail(ex)
+            f.Close()
+        End Try
     End Sub
 
     ''' <summary>Answers the next message boxes with these buttons; a box left without one gets its first button.</summary>
