@@ -134,19 +134,22 @@ Public Class ListFileTests
         Assert.StartsWith("No selections have been provided.", UI.Messages.Single())
     End Sub
 
+    ' Picks the list and the save file as the Edit and Extract forms' buttons do, then continues.
+    Private Shared Sub PickNames(ByVal form As Form, ByVal list As String, ByVal saved As String)
+        UI.Pick(list)
+        UI.Click(form.Controls("btnGetFilename"))
+        UI.Pick(saved)
+        UI.Click(form.Controls("btnSave"))
+        UI.Click(form.Controls("btnContinue"))
+    End Sub
+
     <Fact>
     Public Sub Edit_writes_the_list_with_the_days_added_and_removed()
         Dim list As String = UI.ListFile("Company list", "12/25/2023", "01/01/2024", "07/04/2024")
         Dim saved As String = SaveName()
         UI.Run(Sub()
                    Dim w As frmDateWhiz = UI.MainWindow()
-                   UI.Expect(Of frmEditGetFilename)(Sub(g)
-                                                        UI.Pick(list)
-                                                        UI.Click(g.btnGetFilename)
-                                                        UI.Pick(saved)
-                                                        UI.Click(g.btnSave)
-                                                        UI.Click(g.btnContinue)
-                                                    End Sub)
+                   UI.Expect(Of frmEditGetFilename)(Sub(g) PickNames(g, list, saved))
                    UI.Expect(Of frmEditFinal)(
                        Sub(f)
                            Assert.Equal("January, 2023", f.lblDerivedMonthAndYear.Text)
@@ -260,13 +263,7 @@ Public Class ListFileTests
         Dim saved As String = SaveName()
         UI.Run(Sub()
                    Dim w As frmDateWhiz = UI.MainWindow()
-                   UI.Expect(Of frmExtractGetFilenames)(Sub(g)
-                                                            UI.Pick(list)
-                                                            UI.Click(g.btnGetFilename)
-                                                            UI.Pick(saved)
-                                                            UI.Click(g.btnSave)
-                                                            UI.Click(g.btnContinue)
-                                                        End Sub)
+                   UI.Expect(Of frmExtractGetFilenames)(Sub(g) PickNames(g, list, saved))
                    UI.Expect(Of frmExtractOptions)(Sub(o)
                                                        Assert.Equal({"1/1/2024", "12/25/2024"}, {o.lblDateBoundaryLow.Text, o.lblDateBoundaryHigh.Text})
                                                        o.DateTimePicker1.Value = #7/4/2024#
