@@ -91,7 +91,7 @@ Module modMiscellaneous
         Next
         ' frmNag's rule: eight digits, not all zero, divisible by 7.
         blnPgmIsRegistered = False
-        If Len(sKey) = 8 AndAlso sKey Like "########" AndAlso Val(sKey) <> 0 Then
+        If sKey Like "########" AndAlso Val(sKey) <> 0 Then
             blnPgmIsRegistered = (Val(sKey) Mod 7 = 0)
         End If
 

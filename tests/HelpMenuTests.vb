@@ -38,8 +38,9 @@ Public Class HelpMenuTests
     End Sub
 
     ' Runs Sub Main: answers the registration request with "Register Later" when it comes, and gives
-    ' back the main window's title and whether its tooltips are on; File > Exit ends the program.
-    Private Shared Function Start(ByRef nagShown As Boolean) As Tuple(Of String, Boolean)
+    ' back whether it came, the main window's title and whether its tooltips are on; File > Exit
+    ' ends the program.
+    Private Shared Function Start() As Tuple(Of Boolean, String, Boolean)
         Dim shown As Boolean, title As String = "", tips As Boolean
         UI.Run(Sub()
                    UI.Expect(Of frmNag)(Sub(n)
@@ -53,8 +54,7 @@ Public Class HelpMenuTests
                                              End Sub)
                    modMiscellaneous.Main()
                End Sub)
-        nagShown = shown
-        Return Tuple.Create(title, tips)
+        Return Tuple.Create(shown, title, tips)
     End Function
 
     <Fact>
@@ -63,13 +63,12 @@ Public Class HelpMenuTests
         For Each run In {({"on", "11111111"}), ({"off", "00000000"}), ({"on", "1234567x"}), ({"off", "7777777"})}
             SaveSetting("DateWhiz", "General", "Helptips", run(0))
             StoreDigits(run(1))
-            Dim nagShown As Boolean
-            Dim window As Tuple(Of String, Boolean) = Start(nagShown)
-            Assert.True(nagShown, run(1))
+            Dim started As Tuple(Of Boolean, String, Boolean) = Start()
+            Assert.True(started.Item1, run(1))
             Assert.False(modMiscellaneous.blnPgmIsRegistered, run(1))
-            Assert.Equal(" DateWhiz    Calculate a date", window.Item1)
+            Assert.Equal(" DateWhiz    Calculate a date", started.Item2)
             Assert.Equal(run(0) = "on", modMiscellaneous.blnToolTipsAreActive)
-            Assert.Equal(run(0) = "on", window.Item2)
+            Assert.Equal(run(0) = "on", started.Item3)
         Next
     End Sub
 
@@ -85,8 +84,7 @@ Public Class HelpMenuTests
                    Assert.False(w.mnuitmTurnOn.Checked)
                End Sub)
         Assert.Equal("off", GetSetting("DateWhiz", "General", "Helptips"))
-        Dim nagShown As Boolean
-        Assert.False(Start(nagShown).Item2)
+        Assert.False(Start().Item3)
         UI.Run(Sub() UI.MainWindow().mnuitmTurnOn.PerformClick())
         Assert.Equal("on", GetSetting("DateWhiz", "General", "Helptips"))
     End Sub
