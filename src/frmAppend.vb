@@ -304,15 +304,17 @@ L1:
         ' blnFlag records how far the open test got. False when an exception is caught means file
         ' 1 failed, true means file 2 failed.
         blnFlag = boolean_FALSE      'Assume file 1 available
+        Dim ParticipantFile1Test As System.IO.StreamReader = Nothing
         Try
             Dim work1 As New System.IO.FileStream(sGetFile1Path, System.IO.FileMode.Open, System.IO.FileAccess.Read)
-            Dim ParticipantFile1Test As System.IO.StreamReader = New System.IO.StreamReader(work1)
+            ParticipantFile1Test = New System.IO.StreamReader(work1)
             blnFlag = boolean_TRUE
             Dim work2 As New System.IO.FileStream(sGetFile2Path, System.IO.FileMode.Open, System.IO.FileAccess.Read)
             Dim ParticipantFile2Test As System.IO.StreamReader = New System.IO.StreamReader(work2)
             ParticipantFile1Test.Close()
             ParticipantFile2Test.Close()
         Catch eAvail As Exception
+            If Not ParticipantFile1Test Is Nothing Then ParticipantFile1Test.Close()
             If blnFlag = boolean_FALSE Then
                 InputFileError(sGetFile1Path, eAvail.Message.ToString)
                 btnGetFile1.Focus()
@@ -326,6 +328,8 @@ L1:
         ' Append process
         ' 
         Dim SaveFile As System.IO.StreamWriter = Nothing
+        Dim ParticipantFile1 As System.IO.StreamReader = Nothing
+        Dim ParticipantFile2 As System.IO.StreamReader = Nothing
         Try
             ' Begin and End lines start with "*", not a digit. If this output is later used as a
             ' participant, those lines are copied but never parsed as dates.
@@ -333,9 +337,9 @@ L1:
             Dim work1 As New System.IO.FileStream(sGetFile3Path, System.IO.FileMode.CreateNew, System.IO.FileAccess.Write)
             SaveFile = New System.IO.StreamWriter(work1)
             Dim work2 As New System.IO.FileStream(sGetFile1Path, System.IO.FileMode.Open, System.IO.FileAccess.Read)
-            Dim ParticipantFile1 As System.IO.StreamReader = New System.IO.StreamReader(work2)
+            ParticipantFile1 = New System.IO.StreamReader(work2)
             Dim work3 As New System.IO.FileStream(sGetFile2Path, System.IO.FileMode.Open, System.IO.FileAccess.Read)
-            Dim ParticipantFile2 As System.IO.StreamReader = New System.IO.StreamReader(work3)
+            ParticipantFile2 = New System.IO.StreamReader(work3)
             ' Example stamp: "** DateWhiz <long date> <long time>  Append   Begin". The date and
             ' time use the current culture's long formats.
             sStamp = sStamp & DateTime.Now.ToLongDateString & " " & DateTime.Now.ToLongTimeString
@@ -479,6 +483,8 @@ L0:
             ' Any exception in the append marks the run as failed, so the save file is deleted
             ' below.
             blnInputFileError = boolean_TRUE
+            If Not ParticipantFile1 Is Nothing Then ParticipantFile1.Close()
+            If Not ParticipantFile2 Is Nothing Then ParticipantFile2.Close()
             If Not SaveFile Is Nothing Then
                 Try
                     SaveFile.Close()

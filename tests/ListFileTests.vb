@@ -252,6 +252,8 @@ Public Class ListFileTests
             Assert.Contains(UI.Messages, Function(m) m.Contains(c(3)))
             If c(2) IsNot Nothing AndAlso c(2) <> list2024 Then Assert.False(File.Exists(c(2)), c(3))
         Next
+        ' The refusals leave no participant open, so it can be written again.
+        File.AppendAllText(list2023, "")
     End Sub
 
     Private Shared ReadOnly ExtractList As String() = {"Extract me", "01/01/2024", "05/27/2024", "note in the middle",
