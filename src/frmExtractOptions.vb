@@ -193,6 +193,13 @@ getNextrecord:
             ' report error
             InputFileError(sExtractionListFilename, ex.Message.ToString)
             Try
+                ' = close both files, so the extraction file can be deleted =
+                iStreamReader.Close()
+                If Not otw Is Nothing Then otw.Close()
+            Catch
+                ' the writer's stream is closed even when its last flush fails
+            End Try
+            Try
                 ' = delete extraction file =
                 IO.File.Delete(sExtractionListSavename)
             Catch
