@@ -267,9 +267,9 @@ L1:
             btnGetFile3.Focus()
             Exit Sub
         End If
-        ' Paths are compared as text, so one file reached through two different spellings passes
-        ' this check.
-        If sGetFile1Path = sGetFile2Path Then
+        ' Paths are compared as text, ignoring letter case, so one file reached through two
+        ' spellings that differ in more than case passes this check.
+        If String.Equals(sGetFile1Path, sGetFile2Path, StringComparison.OrdinalIgnoreCase) Then
             MsgBox("Exclusion list participants may not be the same." & vbCrLf & vbCrLf & _
                 "Participants:" & vbCrLf & sGetFile1Path & vbCrLf & sGetFile2Path, MsgBoxStyle.OkOnly + MsgBoxStyle.Information, Nothing)
             btnGetFile1.Focus()
@@ -277,7 +277,8 @@ L1:
         End If
         ' The inputs are read while the save file is being written, so the save file must differ
         ' from both.
-        If sGetFile3Path = sGetFile1Path Or sGetFile3Path = sGetFile2Path Then
+        If String.Equals(sGetFile3Path, sGetFile1Path, StringComparison.OrdinalIgnoreCase) Or _
+            String.Equals(sGetFile3Path, sGetFile2Path, StringComparison.OrdinalIgnoreCase) Then
             MsgBox("Save file may not be the same as either exclusion list participant." & vbCrLf & vbCrLf & _
                 "Save file:" & vbCrLf & sGetFile3Path & vbCrLf & vbCrLf & "Participants:" & vbCrLf & _
                 sGetFile1Path & vbCrLf & sGetFile2Path, MsgBoxStyle.OkOnly + MsgBoxStyle.Information, Nothing)

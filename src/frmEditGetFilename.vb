@@ -117,8 +117,8 @@ Public Class frmEditGetFilename
             Exit Sub
         End If
 
-        ' Reading from and saving to the same file is refused.
-        If sEditListSavename = sEditListFilename Then
+        ' Reading from and saving to the same file is refused, whatever the letter case.
+        If String.Equals(sEditListSavename, sEditListFilename, StringComparison.OrdinalIgnoreCase) Then
             MsgBox("Edit exclusion list and save file names may not be identical." & cstrSkipLines & sEditListFilename, vbInformation)
             btnGetFilename.Focus()
             Exit Sub

@@ -95,9 +95,9 @@ Public Class frmExtractGetFilenames
             Exit Sub
         End If
         '  These should not be the same file!
-        If sExtractionListSavename = sExtractionListFilename Then
-            ' This is an exact string comparison, so only identical spellings of the same path are
-            ' caught.
+        If String.Equals(sExtractionListSavename, sExtractionListFilename, StringComparison.OrdinalIgnoreCase) Then
+            ' Letter case is ignored, as in the file system's names, but other spellings of the same
+            ' path are not caught.
             MsgBox("Exclusion list file and save file names are identical.  This is invalid.", MsgBoxStyle.Information)
             btnGetFilename.Focus()
             Exit Sub
