@@ -152,9 +152,9 @@ Partial Public Class frmDateWhiz
         Dim tempStringA As String
         Dim tempIntegerA As Integer
 
-        ' Any selection is removed on every key press, even one that is then rejected, so typing
-        ' over a selection replaces it.
-        If txbOffset.SelectionLength > 0 Then
+        ' A selection is removed when a digit is typed, so typing over a selection replaces it.
+        ' Other keys, such as the copy shortcut or backspace, leave it to the text box.
+        If txbOffset.SelectionLength > 0 AndAlso e.KeyChar >= "0"c AndAlso e.KeyChar <= "9"c Then
             txbOffset.SelectedText = ""
         End If
 
