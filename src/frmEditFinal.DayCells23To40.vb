@@ -1,10 +1,5 @@
 Option Strict On
 Option Explicit On
-Imports VB = Microsoft.VisualBasic
-Imports System
-Imports System.Windows.Forms
-
-Imports System.Threading.Thread
 
 Partial Public Class frmEditFinal
 	Inherits System.Windows.Forms.Form

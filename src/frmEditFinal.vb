@@ -1,13 +1,11 @@
 Option Strict On
 Option Explicit On
 
-Imports System.Environment
-
 Partial Public Class frmEditFinal
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmShowDateDetails_Load(ByVal sender As System.Object, _
-                                        ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmEditFinal_Load(ByVal sender As System.Object, _
+                                  ByVal e As System.EventArgs) Handles MyBase.Load
         Dim blnTrue As Boolean = True
 
         ' The help text shows sEditListFilename and sEditListSavename as they are when the form
