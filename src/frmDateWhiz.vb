@@ -13,10 +13,6 @@ Partial Public Class frmDateWhiz
     End Sub
 
     Private Sub frmDateWhiz_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' [TRUE] is an ordinary local Boolean set to True; the brackets let the keyword serve as a
-        ' name. "= [TRUE]" therefore tests the same as "= True", and changing this value would
-        ' invert every such test in the method. FALSE without brackets is still the keyword.
-        Dim [TRUE] As Boolean = True
 
         '=============
         'Functional purpose:  1.    At program startup - Configures this form object using available default settings.
@@ -43,12 +39,12 @@ Partial Public Class frmDateWhiz
             ExistsB = System.IO.File.Exists(strMsg)
 
 
-            If ExistsB = [TRUE] Then
+            If ExistsB = True Then
                 'DateWhiz exe exists
                 strMsg = modMiscellaneous.sStartupCurrentDirectoryPath + "\DateWhiz.htm"
                 ExistsB = System.IO.File.Exists(strMsg)
 
-                If ExistsB = [TRUE] Then
+                If ExistsB = True Then
                     'do not disable help menu item
                 Else
                     'disable help menu item
@@ -66,7 +62,7 @@ Partial Public Class frmDateWhiz
         'set todaysDate
         Me.lblTodaysDate.Text = System.DateTime.Now.ToLongDateString
 
-        If modMiscellaneous.blnToolTipsAreActive = [TRUE] Then
+        If modMiscellaneous.blnToolTipsAreActive = True Then
             Me.ToolTip1.Active = True
             Me.mnuitmTurnOn.Checked = True
             Me.mnuitmTurnOff.Checked = False
@@ -203,7 +199,7 @@ Partial Public Class frmDateWhiz
 
         modMiscellaneous.blnToolTipsAreActive = True
         Me.mnuitmTurnOn.Checked = True
-        Me.mnuitmTurnOff.Checked = FALSE
+        Me.mnuitmTurnOff.Checked = False
         Me.ToolTip1.Active = True
         sTempSaveSettingsString = "on"
         ' Stored with SaveSetting under application "DateWhiz", section "General", key "Helptips".
@@ -222,9 +218,9 @@ Partial Public Class frmDateWhiz
         Dim sTempSaveSettingsString As String
 
         modMiscellaneous.blnToolTipsAreActive = False
-        Me.mnuitmTurnOn.Checked = FALSE
+        Me.mnuitmTurnOn.Checked = False
         Me.mnuitmTurnOff.Checked = True
-        Me.ToolTip1.Active = FALSE
+        Me.ToolTip1.Active = False
         sTempSaveSettingsString = "off"
         SaveSetting("DateWhiz", "General", "Helptips", sTempSaveSettingsString)
 
@@ -248,12 +244,11 @@ Partial Public Class frmDateWhiz
         'Called subroutines:
         'Output:
         '================================================================================
-        Dim [TRUE] As Boolean = True
 
         ' Any skip option forces the day walk. Otherwise a single DateAdd covers days, weeks,
         ' months or years. The skip handlers also lock the type to days, so the walk never has to
         ' handle the other types.
-        If modMiscellaneous.blnSkipAllSundaysInEffect = [TRUE] Or modMiscellaneous.blnSkipAllSaturdaysInEffect = [TRUE] Or modMiscellaneous.blnChkboxSkipDaysInExclusionListIsChecked = [TRUE] Then
+        If modMiscellaneous.blnSkipAllSundaysInEffect = True Or modMiscellaneous.blnSkipAllSaturdaysInEffect = True Or modMiscellaneous.blnChkboxSkipDaysInExclusionListIsChecked = True Then
             'exclusions list present or exclusions active
             Call ProcessExclusions()
 
@@ -321,28 +316,27 @@ Partial Public Class frmDateWhiz
         'Called subroutines:
         'Output:
         '================================================================================
-        Dim [TRUE] As Boolean = True
 
         'in order to turn on chkboxSkipDaysInExclusionList---must already have an exclusions list present
         '===================================================================================================
 
-        If Me.chkboxSkipDaysInExclusionList.Checked = [TRUE] Then
+        If Me.chkboxSkipDaysInExclusionList.Checked = True Then
             ' Setting Checked to False below raises this handler again with the box clear. That
             ' nested run restores the default boundaries before control returns here.
-            If modMiscellaneous.blnAnExclusionListIsOpen = FALSE Then
+            If modMiscellaneous.blnAnExclusionListIsOpen = False Then
                 'no exclusion list is open.  reset chkbox checkmark to off, issue error and return to normal 0
                 MsgBox("No exclusion list ""open"".   Please ""open"" an exclusion list.", _
                         MsgBoxStyle.Information)
-                Me.chkboxSkipDaysInExclusionList.Checked = FALSE
-                modMiscellaneous.blnChkboxSkipDaysInExclusionListIsChecked = FALSE
+                Me.chkboxSkipDaysInExclusionList.Checked = False
+                modMiscellaneous.blnChkboxSkipDaysInExclusionListIsChecked = False
                 Exit Sub
             End If
         End If
 
-        If Me.chkboxSkipDaysInExclusionList.Checked = [TRUE] Then
-            modMiscellaneous.blnChkboxSkipDaysInExclusionListIsChecked = TRUE
+        If Me.chkboxSkipDaysInExclusionList.Checked = True Then
+            modMiscellaneous.blnChkboxSkipDaysInExclusionListIsChecked = True
         Else
-            modMiscellaneous.blnChkboxSkipDaysInExclusionListIsChecked = FALSE
+            modMiscellaneous.blnChkboxSkipDaysInExclusionListIsChecked = False
         End If
 
         'if chkboxSkipDaysInExclusionList is checked on then set upper/lower Date Boundaries
@@ -370,14 +364,14 @@ Partial Public Class frmDateWhiz
 
         ' Exclusion skipping walks day by day, so the type is forced to days and the other types
         ' are disabled.
-        If Me.chkboxSkipDaysInExclusionList.Checked = TRUE Then
-            Me.rbTypeDays.Checked = TRUE
-            Me.rbTypeWeeks.Checked = FALSE
-            Me.rbTypeMonths.Checked = FALSE
-            Me.rbTypeYears.Checked = FALSE
-            Me.rbTypeMonths.Enabled = FALSE
-            Me.rbTypeYears.Enabled = FALSE
-            Me.rbTypeWeeks.Enabled = FALSE
+        If Me.chkboxSkipDaysInExclusionList.Checked = True Then
+            Me.rbTypeDays.Checked = True
+            Me.rbTypeWeeks.Checked = False
+            Me.rbTypeMonths.Checked = False
+            Me.rbTypeYears.Checked = False
+            Me.rbTypeMonths.Enabled = False
+            Me.rbTypeYears.Enabled = False
+            Me.rbTypeWeeks.Enabled = False
         End If
 
 
@@ -387,9 +381,9 @@ Partial Public Class frmDateWhiz
         Not Me.cbSkipAllSaturdays.Checked And _
         Not Me.chkboxSkipDaysInExclusionList.Checked Then
 
-            Me.rbTypeMonths.Enabled = TRUE
-            Me.rbTypeYears.Enabled = TRUE
-            Me.rbTypeWeeks.Enabled = TRUE
+            Me.rbTypeMonths.Enabled = True
+            Me.rbTypeYears.Enabled = True
+            Me.rbTypeWeeks.Enabled = True
         End If
 
 
@@ -428,7 +422,6 @@ Partial Public Class frmDateWhiz
         'Called subroutines:  None
         'Output:
         '================================================================================
-        Dim [TRUE] As Boolean = True
         Dim GregorianDate As Date
         Dim ModifiedDate As Date
         Dim FormShowDateDetailsFrm As New frmShowDateDetails
@@ -448,17 +441,17 @@ Partial Public Class frmDateWhiz
 
             FormShowDateDetailsFrm.lblDesc01.Text = "Processing ""base date"""
 
-            If Me.rbAddOffset.Checked = [TRUE] Then
+            If Me.rbAddOffset.Checked = True Then
                 FormShowDateDetailsFrm.lblDesc02.Text = "by adding an offset value of"
                 FormShowDateDetailsFrm.lblData02.Text = Me.txbOffset.Text
 
-                If Me.rbTypeDays.Checked = [TRUE] Then
+                If Me.rbTypeDays.Checked = True Then
                     FormShowDateDetailsFrm.lblDesc03.Text = "measured in days."
                     FormShowDateDetailsFrm.lblData03.Text = ""
                     ModifiedDate = DateAdd(DateInterval.Day, theOffSet, benchmarkDate)
                 End If
 
-                If Me.rbTypeWeeks.Checked = [TRUE] Then
+                If Me.rbTypeWeeks.Checked = True Then
                     FormShowDateDetailsFrm.lblDesc03.Text = "measured in weeks."
                     FormShowDateDetailsFrm.lblData03.Text = ""
                     'make weeks-- days for dateAdd
@@ -466,7 +459,7 @@ Partial Public Class frmDateWhiz
                     ModifiedDate = DateAdd(DateInterval.Day, theOffSet, benchmarkDate)
                 End If
 
-                If Me.rbTypeMonths.Checked = [TRUE] Then
+                If Me.rbTypeMonths.Checked = True Then
                     FormShowDateDetailsFrm.lblDesc03.Text = "measured in months."
                     FormShowDateDetailsFrm.lblData03.Text = ""
                     ' DateAdd by month keeps the day of month where it exists and otherwise moves
@@ -475,7 +468,7 @@ Partial Public Class frmDateWhiz
                     ModifiedDate = DateAdd(DateInterval.Month, theOffSet, benchmarkDate)
                 End If
 
-                If Me.rbTypeYears.Checked = [TRUE] Then
+                If Me.rbTypeYears.Checked = True Then
                     FormShowDateDetailsFrm.lblDesc03.Text = "measured in years."
                     FormShowDateDetailsFrm.lblData03.Text = ""
                     ' Likewise, the 29th of February plus 1 year gives the 28th of February.
@@ -493,14 +486,14 @@ Partial Public Class frmDateWhiz
                 ' days per week.
                 theOffSet = theOffSet * -1
 
-                If Me.rbTypeDays.Checked = [TRUE] Then
+                If Me.rbTypeDays.Checked = True Then
                     FormShowDateDetailsFrm.lblDesc03.Text = "measured in days."
                     FormShowDateDetailsFrm.lblData03.Text = ""
                     ModifiedDate = DateAdd(DateInterval.Day, theOffSet, benchmarkDate)
                 End If
 
 
-                If Me.rbTypeWeeks.Checked = [TRUE] Then
+                If Me.rbTypeWeeks.Checked = True Then
                     FormShowDateDetailsFrm.lblDesc03.Text = "measured in weeks."
                     FormShowDateDetailsFrm.lblData03.Text = ""
                     'make weeks-- days for dateAdd
@@ -508,13 +501,13 @@ Partial Public Class frmDateWhiz
                     ModifiedDate = DateAdd(DateInterval.Day, theOffSet, benchmarkDate)
                 End If
 
-                If Me.rbTypeMonths.Checked = [TRUE] Then
+                If Me.rbTypeMonths.Checked = True Then
                     FormShowDateDetailsFrm.lblDesc03.Text = "measured in months."
                     FormShowDateDetailsFrm.lblData03.Text = ""
                     ModifiedDate = DateAdd(DateInterval.Month, theOffSet, benchmarkDate)
                 End If
 
-                If Me.rbTypeYears.Checked = [TRUE] Then
+                If Me.rbTypeYears.Checked = True Then
                     FormShowDateDetailsFrm.lblDesc03.Text = "measured in years."
                     FormShowDateDetailsFrm.lblData03.Text = ""
                     ModifiedDate = DateAdd(DateInterval.Year, theOffSet, benchmarkDate)
@@ -559,10 +552,10 @@ Partial Public Class frmDateWhiz
         FormShowDateDetailsFrm.lblDerivedDate.Text = "Derived date:  " & vbCrLf & _
                                 GregorianDate.ToLongDateString
 
-        If modMiscellaneous.blnToolTipsAreActive = [TRUE] Then
-            FormShowDateDetailsFrm.ToolTip2.Active = TRUE
+        If modMiscellaneous.blnToolTipsAreActive = True Then
+            FormShowDateDetailsFrm.ToolTip2.Active = True
         Else
-            FormShowDateDetailsFrm.ToolTip2.Active = FALSE
+            FormShowDateDetailsFrm.ToolTip2.Active = False
         End If
 
 
@@ -590,7 +583,6 @@ Partial Public Class frmDateWhiz
         'Called subroutines:
         'Output:
         '================================================================================
-        Dim [TRUE] As Boolean = True
         Dim IsOkay As Boolean
         Dim GregorianDate As Date
         Dim iDayCount As Integer = 0
@@ -610,7 +602,7 @@ Partial Public Class frmDateWhiz
             ' offset box) shows the generic error text.
             iErrorHandlingStep = -1
 
-            If Me.rbAddOffset.Checked = [TRUE] Then
+            If Me.rbAddOffset.Checked = True Then
                 dIncrement = 1
             Else
                 dIncrement = -1
@@ -622,7 +614,7 @@ Partial Public Class frmDateWhiz
             ' skips the loop and returns the base date itself.
             Dim loopCount As Integer = CInt(Me.txbOffset.Text)
 
-            Do While IsOkay = [TRUE] And loopCount > 0
+            Do While IsOkay = True And loopCount > 0
                 iErrorHandlingStep = 2
                 ' One calendar day per pass, forward or back by dIncrement. Skipped days still
                 ' move the date but do not raise iDayCount.
@@ -646,8 +638,8 @@ Partial Public Class frmDateWhiz
                 ' ToLongDateString begins with the full day name, so the first three letters are
                 ' "sun" or "sat". This test depends on that culture staying in force.
                 If GregorianDate.ToLongDateString.Substring(0, 3).ToLower = "sun" Then
-                    If Me.cbSkipAllSundays.Checked <> [TRUE] Then
-                        If Me.chkboxSkipDaysInExclusionList.Checked = [TRUE] Then
+                    If Me.cbSkipAllSundays.Checked <> True Then
+                        If Me.chkboxSkipDaysInExclusionList.Checked = True Then
 
                             iErrorHandlingStep = 5
                             ' BinarySearch gives a correct answer only on a list in ascending
@@ -665,19 +657,19 @@ Partial Public Class frmDateWhiz
                                 ' The loop stops as soon as the count reaches the offset, so it
                                 ' always ends on a counted day.
                                 If iDayCount >= loopCount Then
-                                    IsOkay = FALSE
+                                    IsOkay = False
                                 End If
                             End If
                         Else
                             iDayCount += 1
                             If iDayCount >= loopCount Then
-                                IsOkay = FALSE
+                                IsOkay = False
                             End If
                         End If
                     End If
                 ElseIf GregorianDate.ToLongDateString.Substring(0, 3).ToLower = "sat" Then
-                    If Me.cbSkipAllSaturdays.Checked <> [TRUE] Then
-                        If Me.chkboxSkipDaysInExclusionList.Checked = [TRUE] Then
+                    If Me.cbSkipAllSaturdays.Checked <> True Then
+                        If Me.chkboxSkipDaysInExclusionList.Checked = True Then
                             iErrorHandlingStep = 5
                             iSearchKey = modMiscellaneous.ArrayOfExclusionListDays.BinarySearch(GregorianDate)
                             If iSearchKey > -1 Then
@@ -686,13 +678,13 @@ Partial Public Class frmDateWhiz
                                 'date NOT found in exclusion list
                                 iDayCount += 1
                                 If iDayCount >= loopCount Then
-                                    IsOkay = FALSE
+                                    IsOkay = False
                                 End If
                             End If
                         Else
                             iDayCount += 1
                             If iDayCount >= loopCount Then
-                                IsOkay = FALSE
+                                IsOkay = False
                             End If
                         End If
                     End If
@@ -700,11 +692,11 @@ Partial Public Class frmDateWhiz
                 Else    'not Saturday, not Sunday
                     ' This branch reads the module flag rather than the checkbox.
                     ' chkboxSkipDaysInExclusionList_CheckedChanged keeps the two equal.
-                    If modMiscellaneous.blnChkboxSkipDaysInExclusionListIsChecked <> TRUE Then
+                    If modMiscellaneous.blnChkboxSkipDaysInExclusionListIsChecked <> True Then
                         'no exclusion list available.  count this day
                         iDayCount += 1
                         If iDayCount >= loopCount Then
-                            IsOkay = FALSE
+                            IsOkay = False
                         End If
                     Else
                         '-----
@@ -726,7 +718,7 @@ Partial Public Class frmDateWhiz
                             'see next available date
                             iDayCount += 1
                             If iDayCount >= loopCount Then
-                                IsOkay = FALSE
+                                IsOkay = False
                             End If
                         End If
 
@@ -795,7 +787,6 @@ Partial Public Class frmDateWhiz
         'Called subroutines:
         'Output:
         '================================================================================
-        Dim [TRUE] As Boolean = True
         Dim FormShowDateDetailsFrm As New frmShowDateDetails
         Dim DateString As String
         Dim benchmarkDate As Date
@@ -814,7 +805,7 @@ Partial Public Class frmDateWhiz
 
             FormShowDateDetailsFrm.lblDesc01.Text = "Processing ""base date"""
 
-            If Me.rbAddOffset.Checked = [TRUE] Then
+            If Me.rbAddOffset.Checked = True Then
 
                 'adding an offset value of theOffset to an existing date
                 '--------------------------------------------------------
@@ -841,8 +832,8 @@ Partial Public Class frmDateWhiz
 
         ' blnExclusionListWeekdaysSkipped was set by the ProcessExclusions run just before this
         ' call.
-        If Me.chkboxSkipDaysInExclusionList.Checked = TRUE Then
-            If modMiscellaneous.blnExclusionListWeekdaysSkipped = [TRUE] Then
+        If Me.chkboxSkipDaysInExclusionList.Checked = True Then
+            If modMiscellaneous.blnExclusionListWeekdaysSkipped = True Then
                 FormShowDateDetailsFrm.lblDerivedDesc02.Text = " Weekday exclusions skipped"
             Else
                 FormShowDateDetailsFrm.lblDerivedDesc02.Text = " No weekday exclusions encountered"
@@ -851,7 +842,7 @@ Partial Public Class frmDateWhiz
             FormShowDateDetailsFrm.lblDerivedDesc02.Text = ""
         End If
 
-        If Me.chkboxSkipDaysInExclusionList.Checked = [TRUE] Then
+        If Me.chkboxSkipDaysInExclusionList.Checked = True Then
             FormShowDateDetailsFrm.lblDerivedDesc01.Text = "Exclusion list used in calculations"
         Else
             FormShowDateDetailsFrm.lblDerivedDesc01.Text = "No exclusion list used in calculations"
@@ -863,20 +854,20 @@ Partial Public Class frmDateWhiz
         FormShowDateDetailsFrm.lblDesc06.Text = ""
         FormShowDateDetailsFrm.lblDesc07.Text = ""
 
-        If Me.cbSkipAllSundays.Checked = [TRUE] Then
+        If Me.cbSkipAllSundays.Checked = True Then
             FormShowDateDetailsFrm.lblDesc04.Text = "Skipping all Sundays"
         Else
-            If Me.chkboxSkipDaysInExclusionList.Checked = [TRUE] Then
+            If Me.chkboxSkipDaysInExclusionList.Checked = True Then
                 FormShowDateDetailsFrm.lblDesc04.Text = "Skipping Sundays in exclusion list"
             Else
                 FormShowDateDetailsFrm.lblDesc04.Text = "Including all Sundays"
             End If
         End If
 
-        If Me.cbSkipAllSaturdays.Checked = [TRUE] Then
+        If Me.cbSkipAllSaturdays.Checked = True Then
             FormShowDateDetailsFrm.lblDesc05.Text = "Skipping all Saturdays"
         Else
-            If Me.chkboxSkipDaysInExclusionList.Checked = [TRUE] Then
+            If Me.chkboxSkipDaysInExclusionList.Checked = True Then
                 FormShowDateDetailsFrm.lblDesc05.Text = "Skipping Saturdays in exclusion list"
             Else
                 FormShowDateDetailsFrm.lblDesc05.Text = "Including all Saturdays"
@@ -884,7 +875,7 @@ Partial Public Class frmDateWhiz
         End If
 
         'exclusion list   skipDaysInEclusionList=True
-        If Me.chkboxSkipDaysInExclusionList.Checked = [TRUE] Then
+        If Me.chkboxSkipDaysInExclusionList.Checked = True Then
             FormShowDateDetailsFrm.lblDesc06.Text = "Skipping days in exclusion list"
             FormShowDateDetailsFrm.lblDesc07.Text = modMiscellaneous.sExclusionListFileName
         Else
@@ -907,10 +898,10 @@ Partial Public Class frmDateWhiz
         FormShowDateDetailsFrm.lblDerivedDate.Text = "Derived date:  " & vbCrLf & _
                                 derivedDateTime.ToLongDateString
 
-        If modMiscellaneous.blnToolTipsAreActive = [TRUE] Then
-            FormShowDateDetailsFrm.ToolTip2.Active = TRUE
+        If modMiscellaneous.blnToolTipsAreActive = True Then
+            FormShowDateDetailsFrm.ToolTip2.Active = True
         Else
-            FormShowDateDetailsFrm.ToolTip2.Active = FALSE
+            FormShowDateDetailsFrm.ToolTip2.Active = False
         End If
 
         modMiscellaneous.dtDerivedDateCalendar = derivedDateTime
@@ -929,7 +920,6 @@ Partial Public Class frmDateWhiz
         'Called subroutines:
         'Output:
         '================================================================================
-        Dim [TRUE] As Boolean = True
         Dim ds1 As System.IO.StreamReader
         Dim fs1 As System.IO.FileStream
         Dim strTemp1 As String
@@ -945,16 +935,16 @@ Partial Public Class frmDateWhiz
         '-----------------------------------------------------------
         ' delete all existing list data
         '-----------------------------------------------------------
-        Me.chkboxSkipDaysInExclusionList.Checked = FALSE
+        Me.chkboxSkipDaysInExclusionList.Checked = False
         ' The uncheck just above has already run the checkbox handler, which restored the default
         ' date boundaries.
         modMiscellaneous.sExclusionListPathAndFilename = ""
         Me.lblExclusionListOpenOrClose.Text = "No exclusion list ""open""."
-        modMiscellaneous.blnAnExclusionListIsOpen = FALSE
+        modMiscellaneous.blnAnExclusionListIsOpen = False
         MenuItemExclusionListGreyOrNot()
         Me.statusbar1.Text = ""
 
-        Me.chkboxSkipDaysInExclusionList.Checked = FALSE
+        Me.chkboxSkipDaysInExclusionList.Checked = False
         Me.cbSkipAllSundays.Checked = False
         Me.cbSkipAllSaturdays.Checked = False
         '
@@ -972,9 +962,9 @@ Partial Public Class frmDateWhiz
             dlg1.Filter = "Exclusion Lists (*.txt)|*.txt|All Files (*.*)|*.*"
             dlg1.FilterIndex = 0
             dlg1.InitialDirectory = modMiscellaneous.sLastDirectory1
-            dlg1.ReadOnlyChecked = TRUE
+            dlg1.ReadOnlyChecked = True
             dlg1.Title = "Find and select one Exclusion List file to be opened."
-            dlg1.Multiselect = FALSE
+            dlg1.Multiselect = False
 
             If dlg1.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 'valid filename received
@@ -999,7 +989,7 @@ Partial Public Class frmDateWhiz
                     "Exclusion List can not be processed and is not ""opened""", ex.Message.ToString)
             modMiscellaneous.sExclusionListPathAndFilename = ""
             Me.lblExclusionListOpenOrClose.Text = "No exclusion list ""open""."
-            modMiscellaneous.blnAnExclusionListIsOpen = FALSE
+            modMiscellaneous.blnAnExclusionListIsOpen = False
             MenuItemExclusionListGreyOrNot()
             Me.statusbar1.Text = ""
             Exit Sub
@@ -1017,7 +1007,7 @@ Partial Public Class frmDateWhiz
                                            MsgBoxStyle.Information)
                 modMiscellaneous.sExclusionListPathAndFilename = ""
                 Me.lblExclusionListOpenOrClose.Text = "No exclusion list ""open""."
-                modMiscellaneous.blnAnExclusionListIsOpen = FALSE
+                modMiscellaneous.blnAnExclusionListIsOpen = False
                 MenuItemExclusionListGreyOrNot()
                 Me.statusbar1.Text = ""
                 Exit Sub
@@ -1034,7 +1024,7 @@ Partial Public Class frmDateWhiz
 
                 modMiscellaneous.sExclusionListPathAndFilename = ""
                 Me.lblExclusionListOpenOrClose.Text = "No exclusion list ""open""."
-                modMiscellaneous.blnAnExclusionListIsOpen = FALSE
+                modMiscellaneous.blnAnExclusionListIsOpen = False
                 MenuItemExclusionListGreyOrNot()
                 Me.statusbar1.Text = ""
                 Exit Sub
@@ -1044,7 +1034,7 @@ Partial Public Class frmDateWhiz
             InputFileError(modMiscellaneous.sExclusionListPathAndFilename, ex.Message.ToString)
             modMiscellaneous.sExclusionListPathAndFilename = ""
             Me.lblExclusionListOpenOrClose.Text = "No exclusion list ""open""."
-            modMiscellaneous.blnAnExclusionListIsOpen = FALSE
+            modMiscellaneous.blnAnExclusionListIsOpen = False
             MenuItemExclusionListGreyOrNot()
             Me.statusbar1.Text = ""
             Exit Sub
@@ -1078,10 +1068,10 @@ Partial Public Class frmDateWhiz
                             Try
                                 tempDate1 = CDate(sYear1)
                             Catch
-                                blnErrorHasBeenEncountered = TRUE
+                                blnErrorHasBeenEncountered = True
                             End Try
 
-                            If blnErrorHasBeenEncountered = [TRUE] Then
+                            If blnErrorHasBeenEncountered = True Then
                                 Throw New System.Exception( _
                                     "Exclusion List contains an invalid date." & _
                                     vbCrLf & vbCrLf & sYear1)
@@ -1112,10 +1102,10 @@ Partial Public Class frmDateWhiz
                                         "Maybe:" & vbCrLf & "1. Memory resource constrained" & vbCrLf & vbCrLf & _
                                         "See system administrator" & vbCrLf & vbCrLf & ex.Message, _
                                          MsgBoxStyle.Critical)
-                                blnErrorHasBeenEncountered = TRUE
+                                blnErrorHasBeenEncountered = True
                             End Try
 
-                            If blnErrorHasBeenEncountered = [TRUE] Then
+                            If blnErrorHasBeenEncountered = True Then
                                 Exit Do
                             End If
                         End If
@@ -1127,30 +1117,30 @@ Partial Public Class frmDateWhiz
 
                     modMiscellaneous.sExclusionListPathAndFilename = ""
                     Me.lblExclusionListOpenOrClose.Text = "No exclusion list ""open""."
-                    modMiscellaneous.blnAnExclusionListIsOpen = FALSE
+                    modMiscellaneous.blnAnExclusionListIsOpen = False
                     MenuItemExclusionListGreyOrNot()
                     Me.statusbar1.Text = ""
-                    blnErrorHasBeenEncountered = TRUE
+                    blnErrorHasBeenEncountered = True
             Finally
                 ' Closing the StreamReader also closes fs1 underneath it.
                 ds1.Close()
             End Try
-            If blnErrorHasBeenEncountered = [TRUE] Then
+            If blnErrorHasBeenEncountered = True Then
                 Exit Sub
             End If
         Catch ex As Exception
             InputFileError(modMiscellaneous.sExclusionListPathAndFilename & _
                         vbCrLf & vbCrLf & "Exclusion List can not be processed and is not ""opened""", _
                         ex.Message.ToString)
-            blnErrorHasBeenEncountered = TRUE
+            blnErrorHasBeenEncountered = True
             Me.lblExclusionListOpenOrClose.Text = "No exclusion list ""open""."
-            modMiscellaneous.blnAnExclusionListIsOpen = FALSE
+            modMiscellaneous.blnAnExclusionListIsOpen = False
             MenuItemExclusionListGreyOrNot()
             Me.statusbar1.Text = ""
             Exit Sub
         End Try
 
-        If blnErrorHasBeenEncountered = [TRUE] Then
+        If blnErrorHasBeenEncountered = True Then
             Exit Sub
         End If
 
@@ -1159,7 +1149,7 @@ Partial Public Class frmDateWhiz
                     modMiscellaneous.sExclusionListPathAndFilename & vbCrLf & vbCrLf & _
                     "Exclusion List abandoned", MsgBoxStyle.Exclamation)
             Me.lblExclusionListOpenOrClose.Text = "No exclusion list ""open""."
-            modMiscellaneous.blnAnExclusionListIsOpen = FALSE
+            modMiscellaneous.blnAnExclusionListIsOpen = False
             MenuItemExclusionListGreyOrNot()
             Me.statusbar1.Text = ""
             Exit Sub
@@ -1173,7 +1163,7 @@ Partial Public Class frmDateWhiz
                 'process normally
             Else
                 Me.lblExclusionListOpenOrClose.Text = "No exclusion list ""open""."
-                modMiscellaneous.blnAnExclusionListIsOpen = FALSE
+                modMiscellaneous.blnAnExclusionListIsOpen = False
                 MenuItemExclusionListGreyOrNot()
                 Me.statusbar1.Text = ""
                 Exit Sub
@@ -1261,25 +1251,25 @@ Partial Public Class frmDateWhiz
         ' Checking the box runs chkboxSkipDaysInExclusionList_CheckedChanged, which refuses the
         ' check when no list is open. It then reads the first and last entries of
         ' ArrayOfExclusionListDays to set the date boundaries, which would fail on an empty list.
-        Me.chkboxSkipDaysInExclusionList.Checked = TRUE
+        Me.chkboxSkipDaysInExclusionList.Checked = True
         ' Checking these raises their handlers, which set the module skip flags that
         ' btnCalculate_Click reads and force the offset type to days.
-        Me.cbSkipAllSundays.Checked = TRUE
-        Me.cbSkipAllSaturdays.Checked = TRUE
+        Me.cbSkipAllSundays.Checked = True
+        Me.cbSkipAllSaturdays.Checked = True
 
         '------------------------------------------------------------------------
         'any effective change of skipWeekDayInExclusionList should result in type=day
         '------------------------------------------------------------------------
 
-        Me.rbTypeDays.Checked = TRUE
-        Me.rbTypeWeeks.Checked = FALSE
-        Me.rbTypeMonths.Checked = FALSE
-        Me.rbTypeYears.Checked = FALSE
+        Me.rbTypeDays.Checked = True
+        Me.rbTypeWeeks.Checked = False
+        Me.rbTypeMonths.Checked = False
+        Me.rbTypeYears.Checked = False
 
 
-        Me.rbTypeWeeks.Enabled = FALSE
-        Me.rbTypeMonths.Enabled = FALSE
-        Me.rbTypeYears.Enabled = FALSE
+        Me.rbTypeWeeks.Enabled = False
+        Me.rbTypeMonths.Enabled = False
+        Me.rbTypeYears.Enabled = False
 
     End Sub
 
@@ -1292,7 +1282,7 @@ Partial Public Class frmDateWhiz
         '================================================================================
 
         Me.lblExclusionListOpenOrClose.Text = "No exclusion list ""open""."
-        modMiscellaneous.blnAnExclusionListIsOpen = FALSE
+        modMiscellaneous.blnAnExclusionListIsOpen = False
         MenuItemExclusionListGreyOrNot()
         '-----------------------------------------------------------
         ' delete all existing list data
@@ -1307,7 +1297,7 @@ Partial Public Class frmDateWhiz
 
         ' Unchecking runs the checkbox handler, which restores the default boundaries; the two
         ' calls below set them again.
-        Me.chkboxSkipDaysInExclusionList.Checked = FALSE
+        Me.chkboxSkipDaysInExclusionList.Checked = False
         Me.cbSkipAllSundays.Checked = False
         Me.cbSkipAllSaturdays.Checked = False
         '
@@ -1327,29 +1317,28 @@ Partial Public Class frmDateWhiz
         'Called subroutines:
         'Output:
         '================================================================================
-        Dim [TRUE] As Boolean = True
 
-        If Me.cbSkipAllSundays.Checked = [TRUE] Then
+        If Me.cbSkipAllSundays.Checked = True Then
             ' btnCalculate_Click reads this module flag, not the checkbox.
-            modMiscellaneous.blnSkipAllSundaysInEffect = TRUE
-            Me.rbTypeDays.Checked = TRUE
-            Me.rbTypeWeeks.Checked = FALSE
-            Me.rbTypeMonths.Checked = FALSE
-            Me.rbTypeYears.Checked = FALSE
-            Me.rbTypeMonths.Enabled = FALSE
-            Me.rbTypeYears.Enabled = FALSE
-            Me.rbTypeWeeks.Enabled = FALSE
+            modMiscellaneous.blnSkipAllSundaysInEffect = True
+            Me.rbTypeDays.Checked = True
+            Me.rbTypeWeeks.Checked = False
+            Me.rbTypeMonths.Checked = False
+            Me.rbTypeYears.Checked = False
+            Me.rbTypeMonths.Enabled = False
+            Me.rbTypeYears.Enabled = False
+            Me.rbTypeWeeks.Enabled = False
         Else
-            modMiscellaneous.blnSkipAllSundaysInEffect = FALSE
+            modMiscellaneous.blnSkipAllSundaysInEffect = False
         End If
 
-        If Me.cbSkipAllSundays.Checked = FALSE And _
+        If Me.cbSkipAllSundays.Checked = False And _
         Not Me.cbSkipAllSaturdays.Checked And _
         Not Me.chkboxSkipDaysInExclusionList.Checked Then
 
-            Me.rbTypeMonths.Enabled = TRUE
-            Me.rbTypeYears.Enabled = TRUE
-            Me.rbTypeWeeks.Enabled = TRUE
+            Me.rbTypeMonths.Enabled = True
+            Me.rbTypeYears.Enabled = True
+            Me.rbTypeWeeks.Enabled = True
         End If
 
     End Sub
@@ -1361,28 +1350,27 @@ Partial Public Class frmDateWhiz
         'Called subroutines:
         'Output:
         '================================================================================
-        Dim [TRUE] As Boolean = True
 
-        If Me.cbSkipAllSaturdays.Checked = [TRUE] Then
-            modMiscellaneous.blnSkipAllSaturdaysInEffect = TRUE
-            Me.rbTypeDays.Checked = TRUE
-            Me.rbTypeWeeks.Checked = FALSE
-            Me.rbTypeMonths.Checked = FALSE
-            Me.rbTypeYears.Checked = FALSE
-            Me.rbTypeMonths.Enabled = FALSE
-            Me.rbTypeYears.Enabled = FALSE
-            Me.rbTypeWeeks.Enabled = FALSE
+        If Me.cbSkipAllSaturdays.Checked = True Then
+            modMiscellaneous.blnSkipAllSaturdaysInEffect = True
+            Me.rbTypeDays.Checked = True
+            Me.rbTypeWeeks.Checked = False
+            Me.rbTypeMonths.Checked = False
+            Me.rbTypeYears.Checked = False
+            Me.rbTypeMonths.Enabled = False
+            Me.rbTypeYears.Enabled = False
+            Me.rbTypeWeeks.Enabled = False
         Else
-            modMiscellaneous.blnSkipAllSaturdaysInEffect = FALSE
+            modMiscellaneous.blnSkipAllSaturdaysInEffect = False
         End If
 
-        If Me.cbSkipAllSundays.Checked = FALSE And _
+        If Me.cbSkipAllSundays.Checked = False And _
         Not Me.cbSkipAllSaturdays.Checked And _
         Not Me.chkboxSkipDaysInExclusionList.Checked Then
 
-            Me.rbTypeMonths.Enabled = TRUE
-            Me.rbTypeYears.Enabled = TRUE
-            Me.rbTypeWeeks.Enabled = TRUE
+            Me.rbTypeMonths.Enabled = True
+            Me.rbTypeYears.Enabled = True
+            Me.rbTypeWeeks.Enabled = True
         End If
 
     End Sub
@@ -1419,8 +1407,7 @@ Partial Public Class frmDateWhiz
         'Called subroutines:
         'Output:
         '--------------------------------------
-        Dim [TRUE] As Boolean = True
-        Dim PlanYearB As Boolean = FALSE
+        Dim PlanYearB As Boolean = False
         Dim CountOfListEntriesInThisYear As Integer
         Dim tempDate As Date
         Dim YearFromDate As Integer
@@ -1430,7 +1417,7 @@ Partial Public Class frmDateWhiz
         Dim tempString3 As String
         Dim loopCounter As Integer
         '-------------------------------------------------------------------
-        If modMiscellaneous.blnAnExclusionListIsOpen = FALSE Then
+        If modMiscellaneous.blnAnExclusionListIsOpen = False Then
             MsgBox("No exclusion list is currently open.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -1451,7 +1438,7 @@ Partial Public Class frmDateWhiz
         End If
         '-------------------------------------------------------------------
 
-        PlanYearB = FALSE
+        PlanYearB = False
         ' Format "0000" pads the year to four digits.
         Dim fileNameArr As String = "Exclusion list dates for year: " & _
                 Format(modMiscellaneous.iViewThisPlanYear, "0000") & "    " & vbCrLf & vbCrLf & _
@@ -1462,7 +1449,7 @@ Partial Public Class frmDateWhiz
             YearFromDate = DatePart(DateInterval.Year, CType(modMiscellaneous.ArrayOfExclusionListDays.Item(loopCounter), Date))
             If YearFromDate = modMiscellaneous.iViewThisPlanYear Then
                 'found a day in exclusion list which has VIEW TIS YEAR year
-                PlanYearB = TRUE
+                PlanYearB = True
                 CountOfListEntriesInThisYear += 1
 
                 tempDate = CDate(modMiscellaneous.ArrayOfExclusionListDays.Item(loopCounter))
@@ -1481,7 +1468,7 @@ Partial Public Class frmDateWhiz
 
         Try
 
-            If PlanYearB = [TRUE] Then
+            If PlanYearB = True Then
                 ' The cap keeps the message box to at most 31 date lines plus the heading.
                 If CountOfListEntriesInThisYear >= 32 Then
                     Dim msgLocal As String = "Year " & Format(modMiscellaneous.iViewThisPlanYear, "0000") & " dates available exceed capability of this feature."
@@ -1509,11 +1496,10 @@ Partial Public Class frmDateWhiz
         'Called subroutines:
         'Output:
         '--------------------------------------
-        Dim [TRUE] As Boolean = True
 
         Try
 
-            If modMiscellaneous.blnAnExclusionListIsOpen = [TRUE] Then
+            If modMiscellaneous.blnAnExclusionListIsOpen = True Then
                 ' Clipboard failures, such as the clipboard being held by another process, are
                 ' swallowed by the empty Catch.
                 System.Windows.Forms.Clipboard.SetDataObject(modMiscellaneous.sExclusionListPath)
@@ -1533,11 +1519,10 @@ Partial Public Class frmDateWhiz
         'Called subroutines:
         'Output:
         '--------------------------------------
-        Dim [TRUE] As Boolean = True
 
         Try
 
-            If modMiscellaneous.blnAnExclusionListIsOpen = [TRUE] Then
+            If modMiscellaneous.blnAnExclusionListIsOpen = True Then
                 System.Windows.Forms.Clipboard.SetDataObject(modMiscellaneous.sExclusionListFileName)
             Else
                 MsgBox("No exclusion list ""open"".", MsgBoxStyle.Information)
@@ -1555,10 +1540,9 @@ Partial Public Class frmDateWhiz
         'Called subroutines:
         'Output:
         '--------------------------------------
-        Dim [TRUE] As Boolean = True
 
         Try
-            If modMiscellaneous.blnAnExclusionListIsOpen = [TRUE] Then
+            If modMiscellaneous.blnAnExclusionListIsOpen = True Then
                 System.Windows.Forms.Clipboard.SetDataObject(modMiscellaneous.sExclusionListPathAndFilename)
             Else
                 MsgBox("No exclusion list ""open"".", MsgBoxStyle.Information)
@@ -1577,12 +1561,11 @@ Partial Public Class frmDateWhiz
         'Called subroutines:
         'Output:
         '--------------------------------------
-        Dim [TRUE] As Boolean = True
 
-        If modMiscellaneous.blnAnExclusionListIsOpen = [TRUE] Then
-            Me.mnuitmCurrentlyOpenedList.Enabled = TRUE
+        If modMiscellaneous.blnAnExclusionListIsOpen = True Then
+            Me.mnuitmCurrentlyOpenedList.Enabled = True
         Else
-            Me.mnuitmCurrentlyOpenedList.Enabled = FALSE
+            Me.mnuitmCurrentlyOpenedList.Enabled = False
         End If
 
     End Sub
