@@ -19,7 +19,6 @@ Partial Public Class frmAppend
 
 #Region " Get Path Button Clicks"
     Private Sub frmAppend_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Const boolean_TRUE As Boolean = True
         btnGetFile1.Text = "Select exclusion file participant " & ControlChars.Quote & _
             "to which" & ControlChars.Quote & " another exclusion file will be appended."
         btnGetFile2.Text = "Select exclusion file participant " & ControlChars.Quote & _
@@ -31,7 +30,7 @@ Partial Public Class frmAppend
         '
         'Tool Tip Processing
         '
-        If blnToolTipsAreActive = boolean_TRUE Then
+        If blnToolTipsAreActive = True Then
             ToolTip1.Active = True
         Else
             ToolTip1.Active = False
@@ -236,8 +235,6 @@ L1:
         '
         'Prerequisites
         '
-        Const boolean_TRUE As Boolean = True
-        Const boolean_FALSE As Boolean = False
         Dim sStamp As String
         Dim sWork1 As String
         Dim sWork2 As String
@@ -245,8 +242,8 @@ L1:
         ' Both dates start at the DateTime default on every click. The first-run test on file 2
         ' depends on that.
         Dim dtsWork2 As DateTime
-        Dim blnInputFileError As Boolean = boolean_FALSE          'Error working input exclusion list.
-        Dim blnOutputFileError As Boolean = boolean_FALSE         'Error working output exclusion list.
+        Dim blnInputFileError As Boolean = False          'Error working input exclusion list.
+        Dim blnOutputFileError As Boolean = False         'Error working output exclusion list.
         '
         ' Check user input
         '
@@ -304,19 +301,19 @@ L1:
         Dim blnFlag As Boolean
         ' blnFlag records how far the open test got. False when an exception is caught means file
         ' 1 failed, true means file 2 failed.
-        blnFlag = boolean_FALSE      'Assume file 1 available
+        blnFlag = False      'Assume file 1 available
         Dim ParticipantFile1Test As System.IO.StreamReader = Nothing
         Try
             Dim work1 As New System.IO.FileStream(sGetFile1Path, System.IO.FileMode.Open, System.IO.FileAccess.Read)
             ParticipantFile1Test = New System.IO.StreamReader(work1)
-            blnFlag = boolean_TRUE
+            blnFlag = True
             Dim work2 As New System.IO.FileStream(sGetFile2Path, System.IO.FileMode.Open, System.IO.FileAccess.Read)
             Dim ParticipantFile2Test As System.IO.StreamReader = New System.IO.StreamReader(work2)
             ParticipantFile1Test.Close()
             ParticipantFile2Test.Close()
         Catch eAvail As Exception
             If Not ParticipantFile1Test Is Nothing Then ParticipantFile1Test.Close()
-            If blnFlag = boolean_FALSE Then
+            If blnFlag = False Then
                 InputFileError(sGetFile1Path, eAvail.Message.ToString)
                 btnGetFile1.Focus()
             Else
@@ -346,7 +343,7 @@ L1:
             sStamp = sStamp & DateTime.Now.ToLongDateString & " " & DateTime.Now.ToLongTimeString
             sStamp = sStamp & "  Append "
             SaveFile.WriteLine(sStamp & "  Begin")
-            Dim blnEmptyFile As Boolean = boolean_TRUE
+            Dim blnEmptyFile As Boolean = True
             While ParticipantFile1.Peek <> -1
                 sWork1 = ParticipantFile1.ReadLine()
                 SaveFile.WriteLine(sWork1)
@@ -355,7 +352,7 @@ L1:
                 ' zero length is ruled out.
                 If Len(sWork1) <> 0 Then
                     'Check for digit.
-                    If IsNumeric(sWork1.Substring(0, 1)) = boolean_TRUE Then
+                    If IsNumeric(sWork1.Substring(0, 1)) = True Then
                         '
                         'Check for length error.
                         '
@@ -369,7 +366,7 @@ L1:
                                     sWork1)
                             Catch eWork2 As Exception
                                 MsgBox("Participant file 1 has an invalid date." & vbCrLf & vbCrLf & sWork1, MsgBoxStyle.Critical, Nothing)
-                                blnInputFileError = boolean_TRUE
+                                blnInputFileError = True
                                 btnGetFile1.Focus()
                                 GoTo L0
                             End Try
@@ -381,10 +378,10 @@ L1:
                             ' Only the first 10 characters are parsed, so any text after the date
                             ' is allowed. CDate reads them with the current culture's date rules.
                             dtsWork1 = CDate(sWork1.Substring(0, 10))
-                            blnEmptyFile = boolean_FALSE
+                            blnEmptyFile = False
                         Catch eCvt As Exception
                             MsgBox("Participant file 1 has an invalid date." & vbCrLf & vbCrLf & sWork1, MsgBoxStyle.Critical, Nothing)
-                            blnInputFileError = boolean_TRUE
+                            blnInputFileError = True
                             btnGetFile1.Focus()
                             GoTo L0
                         End Try
@@ -393,14 +390,14 @@ L1:
             End While
             ' True means no line of file 1 parsed as a date. File 2 is then not read, and the save
             ' file is deleted.
-            If blnEmptyFile = boolean_TRUE Then
+            If blnEmptyFile = True Then
                 MsgBox("Error." & vbCrLf & vbCrLf & sGetFile1Path & vbCrLf & vbCrLf & _
                     "No dates in file.", 48, Nothing)
-                blnInputFileError = boolean_TRUE
+                blnInputFileError = True
                 btnGetFile1.Focus()
             Else
                 ' Reset so the same empty-file test can be applied to file 2.
-                blnEmptyFile = boolean_TRUE
+                blnEmptyFile = True
                 While ParticipantFile2.Peek <> -1
                     sWork2 = ParticipantFile2.ReadLine()
                     SaveFile.WriteLine(sWork2)
@@ -411,7 +408,7 @@ L1:
                     If dtsWork2 = Nothing Then      'First run through only
                         If Len(sWork2) <> 0 Then
                             'Check for number
-                            If IsNumeric(sWork2.Substring(0, 1)) = boolean_TRUE Then
+                            If IsNumeric(sWork2.Substring(0, 1)) = True Then
                                 '
                                 'Check for length error.
                                 '
@@ -421,7 +418,7 @@ L1:
                                     Catch eWork2 As Exception
                                         MsgBox("Participant file 2 has an invalid date." & vbCrLf & vbCrLf & sWork2 & vbCrLf & vbCrLf & _
                                             "Specifically failed line length requirement of 10 characters minimum.", MsgBoxStyle.Critical, Nothing)
-                                        blnInputFileError = boolean_TRUE
+                                        blnInputFileError = True
                                         btnGetFile2.Focus()
                                         GoTo L0
                                     End Try
@@ -431,10 +428,10 @@ L1:
                                 '
                                 Try
                                     dtsWork2 = CDate(sWork2.Substring(0, 10))
-                                    blnEmptyFile = boolean_FALSE
+                                    blnEmptyFile = False
                                 Catch eWork2 As Exception
                                     MsgBox("Participant file 2 has an invalid date." & vbCrLf & vbCrLf & sWork2, MsgBoxStyle.Critical, Nothing)
-                                    blnInputFileError = boolean_TRUE
+                                    blnInputFileError = True
                                     btnGetFile2.Focus()
                                     GoTo L0
                                 End Try
@@ -447,7 +444,7 @@ L1:
                                     ' year of file 1, with the expected year shown as that plus
                                     ' one.
                                     dtsWork1 = DateAdd(DateInterval.Year, -1, dtsWork1)
-                                    blnOutputFileError = boolean_TRUE
+                                    blnOutputFileError = True
                                     'Next line is intentionally thrown.  The Exception
                                     'that is produced is handled by the Catch which follows
                                     'the L0 label.  The "Catch" probes the output error flag and displays an 
@@ -466,10 +463,10 @@ L1:
                     End If
                 End While
                 ' File 2 counts as holding dates once its first date line parses.
-                If blnEmptyFile = boolean_TRUE Then
+                If blnEmptyFile = True Then
                     MsgBox("Error." & vbCrLf & vbCrLf & sGetFile2Path & vbCrLf & vbCrLf & _
                         "No dates in file.", 48, Nothing)
-                    blnInputFileError = boolean_TRUE
+                    blnInputFileError = True
                     btnGetFile2.Focus()
                 End If
             End If
@@ -483,7 +480,7 @@ L0:
         Catch ewb2 As Exception
             ' Any exception in the append marks the run as failed, so the save file is deleted
             ' below.
-            blnInputFileError = boolean_TRUE
+            blnInputFileError = True
             If Not ParticipantFile1 Is Nothing Then ParticipantFile1.Close()
             If Not ParticipantFile2 Is Nothing Then ParticipantFile2.Close()
             If Not SaveFile Is Nothing Then
@@ -494,9 +491,9 @@ L0:
             End If
             ' Only the year-gap throw sets this flag. Every other exception is treated as a save
             ' file failure.
-            If blnOutputFileError = boolean_TRUE Then
+            If blnOutputFileError = True Then
                 MsgBox("Error." & vbCrLf & vbCrLf & ewb2.Message.ToString, MsgBoxStyle.OkOnly + MsgBoxStyle.Information, Nothing)
-                blnOutputFileError = boolean_FALSE
+                blnOutputFileError = False
                 btnGetFile2.Focus()
             Else
                 OutputFileError(sGetFile3Path, ewb2.Message.ToString)
@@ -506,7 +503,7 @@ L0:
         '
         'Ending processing and exit
         '
-        If blnInputFileError = boolean_TRUE Then
+        If blnInputFileError = True Then
             Try
                 System.IO.File.Delete(sGetFile3Path)                         'Remove save
             Catch

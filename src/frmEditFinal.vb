@@ -6,7 +6,6 @@ Partial Public Class frmEditFinal
 
     Private Sub frmEditFinal_Load(ByVal sender As System.Object, _
                                   ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim blnTrue As Boolean = True
 
         ' The help text shows sEditListFilename and sEditListSavename as they are when the form
         ' loads.
@@ -28,7 +27,7 @@ Partial Public Class frmEditFinal
                                                         sEditListSavename
 
 
-        If blnToolTipsAreActive = blnTrue Then
+        If blnToolTipsAreActive = True Then
             ToolTip2.Active = True
         Else
             ToolTip2.Active = False
@@ -401,7 +400,6 @@ Partial Public Class frmEditFinal
     ''' </summary>
     Private Sub InsertIntoArray(ByVal ThisDate As Date)
 
-        Dim blnTrue As Boolean = True
         Dim blnInsertedItemIntoArray As Boolean = True
         ' VB array bounds are inclusive, so this holds count + 1 dates, leaving room for the new
         ' one.
@@ -435,7 +433,7 @@ Partial Public Class frmEditFinal
         Next
 
         ' Still True means no later entry exists, so ThisDate goes last.
-        If blnInsertedItemIntoArray = blnTrue Then
+        If blnInsertedItemIntoArray = True Then
             TempArray(iTempArrayCounter) = ThisDate
         Else
             ' After Exit For the counter still points at the first later entry, so copying resumes
@@ -461,7 +459,6 @@ Partial Public Class frmEditFinal
     ''' </summary>
     Private Sub DeleteFromArray(ByVal ThisDate As Date)
 
-        Dim blnTrue As Boolean = True
         Dim blnInsertedItemIntoArray As Boolean = True
         Dim TempArray(0) As Date
         Dim j As Integer
@@ -492,7 +489,7 @@ Partial Public Class frmEditFinal
             End If
         Next
 
-        If blnInsertedItemIntoArray = blnTrue Then
+        If blnInsertedItemIntoArray = True Then
             MsgBox("Delete from array failed.")
         End If
 

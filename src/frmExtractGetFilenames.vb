@@ -83,7 +83,6 @@ Public Class frmExtractGetFilenames
         Dim fstContract As System.IO.FileStream
         Dim strmRead As System.IO.StreamReader
         Dim iRecCnt As Integer
-        Dim bError As Boolean = True
         If sExtractionListFilename = "" Then
             MsgBox("No exclusion list file selected for extraction.", MsgBoxStyle.Information)
             btnGetFilename.Focus()
@@ -155,8 +154,7 @@ Public Class frmExtractGetFilenames
             bTestError = True
             InputFileError(sExtractionListFilename, excp.Message.ToString)
         End Try
-        ' bError is always True, so this exits on any read or parse error.
-        If bTestError = bError Then
+        If bTestError = True Then
             btnGetFilename.Focus()
             Exit Sub
         End If

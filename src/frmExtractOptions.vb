@@ -13,7 +13,6 @@ Public Class frmExtractOptions
         ' The output from this procedure is file containing "extracted" records.
         ' -----------------------------------------------------------------------------------------------
         ' = initialisation =
-        Dim blnSW1 As Boolean = True
         Dim blnSW2 As Boolean
         Dim otw As IO.StreamWriter
         Dim oFS As IO.FileStream
@@ -118,7 +117,7 @@ Public Class frmExtractOptions
                     ' picker's MinDate. With "prior", header lines are therefore copied. With
                     ' "following", they are copied only when the cut-off equals MinDate and
                     ' cbEqual is checked.
-                    If blnSW2 = blnSW1 Then
+                    If blnSW2 = True Then
                         otw.WriteLine(newrecord)
                     End If
                     ' Skipping to getNextrecord leaves both the switch and intCount unchanged.
@@ -129,7 +128,7 @@ Public Class frmExtractOptions
                     ' if not date i.e. any comment lines with characters in columns 1 to 10 then output and go to get next record
 
                     If Not IsNumeric(newrecord.Substring(0, 1)) Then
-                        If blnSW2 = blnSW1 Then
+                        If blnSW2 = True Then
                             otw.WriteLine(newrecord)
                         End If
                         GoTo getNextrecord
@@ -144,7 +143,7 @@ Public Class frmExtractOptions
                         Catch
                             ' write the data for the extracted file record read (not a date in year-month-day construction)
                             ' rather than blank in the extracted file.
-                            If blnSW2 = blnSW1 Then
+                            If blnSW2 = True Then
                                 otw.WriteLine(newrecord)
                             End If
                             GoTo getNextrecord
@@ -163,7 +162,7 @@ Public Class frmExtractOptions
 
                 ' = check if output file is to be updated =
 
-                If blnSW2 = blnSW1 Then
+                If blnSW2 = True Then
                     otw.WriteLine(newrecord)
                     ' Only date lines are counted, so a run that copies only comments and markers
                     ' reports "No dates extracted."
@@ -240,9 +239,6 @@ getNextrecord:
 
     Private Sub frmExtractOptions_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        ' = initialisation =
-        Const blnSW1 As Boolean = True
-
         ' = set date boundaries to exclusion list file read from disk =
         DateTimePicker1.MinDate = dtExtractDateBoundaryLow
         DateTimePicker1.MaxDate = dtExtractDateBoundaryHigh
@@ -252,7 +248,7 @@ getNextrecord:
         Me.lblDateBoundaryHigh.Text = dtExtractDateBoundaryHigh.ToShortDateString
 
         ' = tool tips =
-        If blnToolTipsAreActive = blnSW1 Then
+        If blnToolTipsAreActive = True Then
             ToolTip1.Active = True
         Else
             ToolTip1.Active = False
@@ -283,10 +279,8 @@ getNextrecord:
     ''' default, False.
     ''' </summary>
     Private Function SetCopySwitchState(ByVal dtextractedFileDate As Date, ByVal dtcutoffdate As Date) As Boolean
-        Const blnSW1 As Boolean = True
-
-        If rbPrior.Checked = blnSW1 Then
-            If cbEqual.Checked = blnSW1 Then
+        If rbPrior.Checked = True Then
+            If cbEqual.Checked = True Then
                 If dtextractedFileDate > dtcutoffdate Then
                     SetCopySwitchState = False
                 Else
@@ -299,8 +293,8 @@ getNextrecord:
                     SetCopySwitchState = False
                 End If
             End If
-        ElseIf rbFollowing.Checked = blnSW1 Then
-            If cbEqual.Checked = blnSW1 Then
+        ElseIf rbFollowing.Checked = True Then
+            If cbEqual.Checked = True Then
                 If dtextractedFileDate < dtcutoffdate Then
                     SetCopySwitchState = False
                 Else

@@ -3,14 +3,13 @@ Partial Public Class frmGenFinal
 
     Private Sub frmGenFinal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim blnTrue As Boolean = True
         Dim sMessageToUser As String = "Click a date to either select it or deselect it." & vbCrLf & vbCrLf & _
             "A date with an aqua background will be included in the exclusion list to be generated." & vbCrLf & vbCrLf & _
             "A date with a white background will not be included in the exclusion list to be generated." & vbCrLf & vbCrLf & _
             "Calendar dates are restricted to year " & Format(iYearToBeGenerated, "0000") & vbCrLf & vbCrLf & _
             "Verify all months contain the exclusion days desired, before clicking ""Generate List"" button."
 
-        If blnToolTipsAreActive = blnTrue Then
+        If blnToolTipsAreActive = True Then
             ToolTip2.Active = True
         Else
             ToolTip2.Active = False
@@ -352,7 +351,6 @@ Partial Public Class frmGenFinal
     ''' </summary>
     Private Sub InsertIntoArray(ByVal ThisDate As Date)
 
-        Dim blnTrue As Boolean = True
         Dim blnActionTaken As Boolean = True
         ' The upper bound equals the current count, which gives one spare slot. For example, 3
         ' entries produce a working array of 4.
@@ -388,7 +386,7 @@ Partial Public Class frmGenFinal
             Next
 
             '### Beyond the Exit For loop, test to see if ThisDate has been inserted
-            If blnActionTaken = blnTrue Then
+            If blnActionTaken = True Then
                 '### ThisDate was not inserted. Instead it is expected as this is the spot to write it to
                 dtWorkingArray(iArrayPointer) = ThisDate
             Else
@@ -419,7 +417,6 @@ Partial Public Class frmGenFinal
     ''' </summary>
     Private Sub DeleteFromArray(ByVal ThisDate As Date)
 
-        Dim blnTrue As Boolean = True
         Dim blnActionTaken As Boolean = True
         Dim dtWorkingArray(0) As Date   'Date Array used for Date entries
         Dim i, iInsertLocn As Integer
@@ -452,7 +449,7 @@ Partial Public Class frmGenFinal
 
         Next
 
-        If blnActionTaken = blnTrue Then MsgBox("Delete from array failed.")
+        If blnActionTaken = True Then MsgBox("Delete from array failed.")
 
         '### Decrease array size by 1 to complete the deletion
         ReDim ArrayForGenExclusions(iNbrOfEntriesInExclusionListArray - 1)

@@ -62,10 +62,8 @@ Partial Public Class frmGenGetYear
 
     Private Sub frmGenGetYear_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim blnToolTipsAreOn As Boolean = True
-
         ' Tooltips follow the application-wide setting each time the form loads.
-        If modMiscellaneous.blnToolTipsAreActive = blnToolTipsAreOn Then ToolTip1.Active = True Else ToolTip1.Active = False
+        If modMiscellaneous.blnToolTipsAreActive = True Then ToolTip1.Active = True Else ToolTip1.Active = False
 
         ' Replaces the designer's "0000". Selecting it lets the first typed digit replace the
         ' whole value.

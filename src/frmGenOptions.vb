@@ -73,13 +73,12 @@ Public Class frmGenOptions
     ''' </summary>
     Private Function FindAllSundays(ByVal InThisYear As Date) As Boolean
         Dim iNbrOfDaysInYear As Integer = 0
-        Dim tmpLeapYearIndicator As Boolean = True
         Dim tmpWorkDayIndicator As Boolean = False
         Dim iCounter As Integer
         Dim strTempString As String
         'Determine if it is a leap year.  We do need to know
         'because it affects the number of days to examine.
-        If Date.IsLeapYear(DatePart(DateInterval.Year, InThisYear)) = tmpLeapYearIndicator Then
+        If Date.IsLeapYear(DatePart(DateInterval.Year, InThisYear)) = True Then
             ' For example, 2024 is a leap year, so the walk covers 366 days and reaches December
             ' 31.
             iNbrOfDaysInYear = 366
@@ -106,13 +105,12 @@ Public Class frmGenOptions
     ''' </summary>
     Private Function FindAllSaturdays(ByVal InThisYear As Date) As Boolean
         Dim iNbrOfDaysInYear As Integer = 0
-        Dim tmpLeapYearIndicator As Boolean = True
         Dim tmpWorkDayIndicator As Boolean = False
         Dim iCounter As Integer
         Dim strTempString As String
         'Determine if it is a leap year.  We do need to know
         'because it affects the number of days to examine.
-        If Date.IsLeapYear(DatePart(DateInterval.Year, InThisYear)) = tmpLeapYearIndicator Then
+        If Date.IsLeapYear(DatePart(DateInterval.Year, InThisYear)) = True Then
             iNbrOfDaysInYear = 366
         Else
             iNbrOfDaysInYear = 365
@@ -318,7 +316,6 @@ Public Class frmGenOptions
     ''' checked option has been processed; any failed lookup exits before that.
     ''' </summary>
     Private Sub btnContinue_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnContinue.Click
-        Dim blnProcessingNeeded As Boolean = True
         Me.Cursor = Cursors.WaitCursor
         'Start by erasing the data variable where we will build our list
         ReDim ArrayForGenExclusions(0)
@@ -330,7 +327,7 @@ Public Class frmGenOptions
         'Most processing requires that we process ALL days of the
         'given year.  First process all Sundays and Saturdays, then
         'continue processing other days according to the other choices.
-        If cbSkipAllSundays.Checked = blnProcessingNeeded Then
+        If cbSkipAllSundays.Checked = True Then
             blnSkipAllSundays = True
             blnDayIndicator = FindAllSundays(datetemp)
             If blnDayIndicator = False Then
@@ -338,7 +335,7 @@ Public Class frmGenOptions
                 Exit Sub
             End If
         End If
-        If cbSkipAllSaturdays.Checked = blnProcessingNeeded Then
+        If cbSkipAllSaturdays.Checked = True Then
             blnSkipAllSaturdays = True
             blnDayIndicator = FindAllSaturdays(datetemp)
             If blnDayIndicator = False Then
@@ -346,19 +343,18 @@ Public Class frmGenOptions
                 Exit Sub
             End If
         End If
-        If cbSkipFederalHolidays.Checked = blnProcessingNeeded Then
+        If cbSkipFederalHolidays.Checked = True Then
             blnDayIndicator = FindAllFederalHolidays(datetemp)
-            ' blnProcessingNeeded is always True, so this test means the lookup returned False.
-            If blnDayIndicator <> blnProcessingNeeded Then
+            If blnDayIndicator = False Then
                 MsgBox("Skip All Federal Holidays search failed.", MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
         End If
-        If cbSkipLincolnsBirthday.Checked = blnProcessingNeeded Then
+        If cbSkipLincolnsBirthday.Checked = True Then
             Dim dtTempDate As Date = CDate("02/12/" & Format(iYearToBeGenerated, "0000"))
             ArrayInsert(dtTempDate)
         End If
-        If cbSkipPresidentsDay.Checked = blnProcessingNeeded Then
+        If cbSkipPresidentsDay.Checked = True Then
             'President's Day is celebrated on the 3rd Monday of February.
             Dim tmpResult As Boolean = False
             Dim iMonthOfYearBeingExamined As Integer = 2
@@ -371,15 +367,15 @@ Public Class frmGenOptions
                 Exit Sub
             End If
         End If
-        If cbSkipValentinesDay.Checked = blnProcessingNeeded Then
+        If cbSkipValentinesDay.Checked = True Then
             Dim dtTempDate As Date = CDate("02/14/" & Format(iYearToBeGenerated, "0000"))
             ArrayInsert(dtTempDate)
         End If
-        If cbSkipStPatricksDay.Checked = blnProcessingNeeded Then
+        If cbSkipStPatricksDay.Checked = True Then
             Dim dtTempDate As Date = CDate("03/17/" & Format(iYearToBeGenerated, "0000"))
             ArrayInsert(dtTempDate)
         End If
-        If cbSkipNationalDayOfPrayer.Checked = blnProcessingNeeded Then
+        If cbSkipNationalDayOfPrayer.Checked = True Then
             'National Day of Prayer is celebrated on the 1st Thursday of May.
             Dim tmpResult As Boolean = False
             Dim iMonthOfYearBeingExamined As Integer = 5
@@ -392,11 +388,11 @@ Public Class frmGenOptions
                 Exit Sub
             End If
         End If
-        If cbSkipFlagDay.Checked = blnProcessingNeeded Then
+        If cbSkipFlagDay.Checked = True Then
             Dim dtTempDate As Date = CDate("06/14/" & Format(iYearToBeGenerated, "0000"))
             ArrayInsert(dtTempDate)
         End If
-        If cbSkipElectionDay.Checked = blnProcessingNeeded Then
+        If cbSkipElectionDay.Checked = True Then
             'Election Day is taken as the 1st Tuesday of November.
             Dim tmpResult As Boolean = False
             Dim iMonthOfYearBeingExamined As Integer = 11
@@ -409,7 +405,7 @@ Public Class frmGenOptions
                 Exit Sub
             End If
         End If
-        If cbSkipDayAfterThanksgiving.Checked = blnProcessingNeeded Then
+        If cbSkipDayAfterThanksgiving.Checked = True Then
             Dim tmpResult As Boolean = False
             Dim iMonthOfYearBeingExamined As Integer = 11
             Dim sDayOfWeek As String = "thu"
@@ -422,15 +418,15 @@ Public Class frmGenOptions
                 Exit Sub
             End If
         End If
-        If cbSkipChristmasEve.Checked = blnProcessingNeeded Then
+        If cbSkipChristmasEve.Checked = True Then
             Dim dtTempDate As Date = CDate("12/24/" & Format(iYearToBeGenerated, "0000"))
             ArrayInsert(dtTempDate)
         End If
-        If cbSkipDayAfterChristmas.Checked = blnProcessingNeeded Then
+        If cbSkipDayAfterChristmas.Checked = True Then
             Dim dtTempDate As Date = CDate("12/26/" & Format(iYearToBeGenerated, "0000"))
             ArrayInsert(dtTempDate)
         End If
-        If cbSkipNewYearsEve.Checked = blnProcessingNeeded Then
+        If cbSkipNewYearsEve.Checked = True Then
             Dim dtTempDate As Date = CDate("12/31/" & Format(iYearToBeGenerated, "0000"))
             ArrayInsert(dtTempDate)
         End If
@@ -469,7 +465,6 @@ Public Class frmGenOptions
     ''' </summary>
     Private Sub frmGenOptions_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Initialize the few set-up variables needed for this set of pages
-        Dim blnTrueValue As Boolean = True
         'The following are the various holidays to be considered for
         'exclusion by this form
         blnSkipAllSundays = False
@@ -501,7 +496,7 @@ Public Class frmGenOptions
         cbSkipDayAfterChristmas.Checked = False
         cbSkipNewYearsEve.Checked = False
 
-        If blnToolTipsAreActive = blnTrueValue Then
+        If blnToolTipsAreActive = True Then
             Me.ToolTip1.Active = True
         Else
             Me.ToolTip1.Active = False

@@ -28,8 +28,6 @@ Public Class frmGetPlanYear
 
     Private Sub frmGetPlanYear_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim blnToolTipsAreVisible As Boolean = True
-
         Dim iYearPtr As Integer
         Dim iYearLow As Integer
         Dim iYearHigh As Integer
@@ -58,7 +56,7 @@ Public Class frmGetPlanYear
         ' Preselecting the lowest year keeps Text from being empty when Continue is pressed.
         DomainUpDown1.SelectedIndex = 0
 
-        If blnToolTipsAreActive = blnToolTipsAreVisible Then
+        If blnToolTipsAreActive = True Then
             ToolTip1.Active = True
         Else
             ToolTip1.Active = False

@@ -139,12 +139,8 @@ Public Class frmShowDateDetails
     ''' </summary>
     Private Sub BuildCalendar(ByVal TheDate As Date)
 
-        Dim blnSkipSun As Boolean
         Dim iMnth As Integer
         Dim iYear As Integer
-
-        ' blnSkipSun stays True. Comparing a flag to it means "the flag is set".
-        blnSkipSun = True
 
         Try
             iMnth = DatePart(DateInterval.Month, TheDate)
@@ -354,13 +350,13 @@ Public Class frmShowDateDetails
                     strDtLongCalCalendar2 = myDbt.ToLongDateString
 
                     If strDtLongCalCalendar2.StartsWith("Sun") Then
-                        If blnSkipAllSundaysInEffect = blnSkipSun Then
+                        If blnSkipAllSundaysInEffect = True Then
 
                             'this tell if a sunday 
                             ctrlBlankSunsOrSats.BackColor = Color.Aqua
                         End If
                     ElseIf strDtLongCalCalendar2.StartsWith("Sat") Then
-                        If blnSkipAllSaturdaysInEffect = blnSkipSun Then
+                        If blnSkipAllSaturdaysInEffect = True Then
 
                             'this tell if it's a saturday
                             ctrlBlankSunsOrSats.BackColor = Color.Aqua
@@ -383,7 +379,7 @@ Public Class frmShowDateDetails
 
             ' Exclusion days are marked only when skipping them is switched on. They share the
             ' Aqua colour with skipped weekend days.
-            If blnChkboxSkipDaysInExclusionListIsChecked = blnSkipSun Then
+            If blnChkboxSkipDaysInExclusionListIsChecked = True Then
 
                 '  Note that month is already being tracked as a string for days 1-9
                 '  need to handle "deriveddatecalendarmonth" as an integer because we add one to it, obviously
@@ -541,7 +537,6 @@ Public Class frmShowDateDetails
         Dim iMOY As Integer
         Dim strTheCalMonthYear As String
 
-        Dim blnYear1 As Boolean = True
         Dim iLocation As Integer
         Dim stringWorking As String
         Dim stringCompared As String
@@ -611,7 +606,7 @@ Public Class frmShowDateDetails
             Next
 
             '  determine if any exclusion data found for what is being displayed now
-            If blnAnyExclusionsToReport = blnYear1 Then
+            If blnAnyExclusionsToReport = True Then
                 If iCountDays >= 32 Then
                     MsgBox("Dates available exceed capability of this feature.", MsgBoxStyle.Information)
                 Else
