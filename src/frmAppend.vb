@@ -95,7 +95,7 @@ Partial Public Class frmAppend
                 btnGetFile1.Focus()
             End If
         Catch ewb1 As Exception
-            InputFileError(sGetFile1Path, ewb1.Message.ToString)
+            InputFileError(sGetFile1Path, ewb1.Message)
             sGetFile1Path = ""
             btnGetFile1.Focus()
         End Try
@@ -123,7 +123,7 @@ L0:
                 Exit Sub
             End If
         Catch ewb1 As Exception
-            InputFileError(sGetFile1Path, ewb1.Message.ToString)
+            InputFileError(sGetFile1Path, ewb1.Message)
             sGetFile1Path = ""
             btnGetFile1.Focus()
         End Try
@@ -157,7 +157,7 @@ L1:
                 btnGetFile2.Focus()
             End If
         Catch ewb1 As Exception
-            InputFileError(sGetFile2Path, ewb1.Message.ToString)
+            InputFileError(sGetFile2Path, ewb1.Message)
             sGetFile2Path = ""
             btnGetFile2.Focus()
         End Try
@@ -184,7 +184,7 @@ L0:
                 Exit Sub
             End If
         Catch ewb1 As Exception
-            InputFileError(sGetFile2Path, ewb1.Message.ToString)
+            InputFileError(sGetFile2Path, ewb1.Message)
             sGetFile2Path = ""
             btnGetFile2.Focus()
         End Try
@@ -223,7 +223,7 @@ L1:
                 btnGetFile3.Focus()
             End If
         Catch ewb1 As Exception
-            OutputFileError(sGetFile3Path, ewb1.Message.ToString)
+            OutputFileError(sGetFile3Path, ewb1.Message)
             sGetFile3Path = ""
             btnGetFile3.Focus()
         End Try
@@ -314,10 +314,10 @@ L1:
         Catch eAvail As Exception
             If Not ParticipantFile1Test Is Nothing Then ParticipantFile1Test.Close()
             If blnFlag = False Then
-                InputFileError(sGetFile1Path, eAvail.Message.ToString)
+                InputFileError(sGetFile1Path, eAvail.Message)
                 btnGetFile1.Focus()
             Else
-                InputFileError(sGetFile2Path, eAvail.Message.ToString)
+                InputFileError(sGetFile2Path, eAvail.Message)
                 btnGetFile2.Focus()
             End If
             Exit Sub
@@ -492,11 +492,11 @@ L0:
             ' Only the year-gap throw sets this flag. Every other exception is treated as a save
             ' file failure.
             If blnOutputFileError = True Then
-                MsgBox("Error." & vbCrLf & vbCrLf & ewb2.Message.ToString, MsgBoxStyle.OkOnly + MsgBoxStyle.Information, Nothing)
+                MsgBox("Error." & vbCrLf & vbCrLf & ewb2.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Information, Nothing)
                 blnOutputFileError = False
                 btnGetFile2.Focus()
             Else
-                OutputFileError(sGetFile3Path, ewb2.Message.ToString)
+                OutputFileError(sGetFile3Path, ewb2.Message)
                 btnGetFile3.Focus()
             End If
         End Try

@@ -986,7 +986,7 @@ Partial Public Class frmDateWhiz
             End If
         Catch ex As Exception
             InputFileError(sExclusionListPathAndFilename & vbCrLf & vbCrLf & _
-                    "Exclusion List can not be processed and is not ""opened""", ex.Message.ToString)
+                    "Exclusion List can not be processed and is not ""opened""", ex.Message)
             modMiscellaneous.sExclusionListPathAndFilename = ""
             Me.lblExclusionListOpenOrClose.Text = "No exclusion list ""open""."
             modMiscellaneous.blnAnExclusionListIsOpen = False
@@ -1031,7 +1031,7 @@ Partial Public Class frmDateWhiz
             End If
 
         Catch ex As Exception
-            InputFileError(modMiscellaneous.sExclusionListPathAndFilename, ex.Message.ToString)
+            InputFileError(modMiscellaneous.sExclusionListPathAndFilename, ex.Message)
             modMiscellaneous.sExclusionListPathAndFilename = ""
             Me.lblExclusionListOpenOrClose.Text = "No exclusion list ""open""."
             modMiscellaneous.blnAnExclusionListIsOpen = False
@@ -1053,7 +1053,7 @@ Partial Public Class frmDateWhiz
                 Do While ds1.Peek <> -1
                     strTemp1 = ds1.ReadLine()
                     If Not Len(strTemp1) = 0 Then
-                        If IsNumeric(CStr(strTemp1.Substring(0, 1))) Then
+                        If IsNumeric(strTemp1.Substring(0, 1)) Then
                             'found  value1
                             If Len(strTemp1) < 10 Then
                                 Throw New System.Exception( _
@@ -1113,7 +1113,7 @@ Partial Public Class frmDateWhiz
                 Loop
             Catch ex As Exception
                 InputFileError(modMiscellaneous.sExclusionListPathAndFilename & _
-                    vbCrLf & vbCrLf & "Exclusion List can not be processed and is not ""opened""", ex.Message.ToString)
+                    vbCrLf & vbCrLf & "Exclusion List can not be processed and is not ""opened""", ex.Message)
 
                     modMiscellaneous.sExclusionListPathAndFilename = ""
                     Me.lblExclusionListOpenOrClose.Text = "No exclusion list ""open""."
@@ -1131,7 +1131,7 @@ Partial Public Class frmDateWhiz
         Catch ex As Exception
             InputFileError(modMiscellaneous.sExclusionListPathAndFilename & _
                         vbCrLf & vbCrLf & "Exclusion List can not be processed and is not ""opened""", _
-                        ex.Message.ToString)
+                        ex.Message)
             blnErrorHasBeenEncountered = True
             Me.lblExclusionListOpenOrClose.Text = "No exclusion list ""open""."
             modMiscellaneous.blnAnExclusionListIsOpen = False

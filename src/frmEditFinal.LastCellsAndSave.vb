@@ -94,7 +94,7 @@ Partial Public Class frmEditFinal
                 objStreamWriter.WriteLine(sDispString & "  End")
 
             Catch ex As Exception
-                OutputFileError(sEditListSavename, ex.Message.ToString())
+                OutputFileError(sEditListSavename, ex.Message)
                 btnSaveList.Focus()
                 bNoErrors = False
             Finally
@@ -117,7 +117,7 @@ Partial Public Class frmEditFinal
             End If
 
         Catch ex As Exception
-            OutputFileError(sEditListSavename, ex.Message.ToString())
+            OutputFileError(sEditListSavename, ex.Message)
             sEditListSavename = ""
             btnSaveList.Focus()
             Exit Sub

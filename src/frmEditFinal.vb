@@ -111,8 +111,8 @@ Partial Public Class frmEditFinal
         Dim sMonthSpec As String
 
         Try
-            iMonthNbr = CInt(DatePart(DateInterval.Month, TheDate))
-            iYearNbr = CInt(DatePart(DateInterval.Year, TheDate))
+            iMonthNbr = DatePart(DateInterval.Month, TheDate)
+            iYearNbr = DatePart(DateInterval.Year, TheDate)
 
             Select Case iMonthNbr
                 Case 1
@@ -149,13 +149,13 @@ Partial Public Class frmEditFinal
             lblDerivedMonthAndYear.Text = sMonthAndYear
 
             'Put month on calendar.
-            iNbrDaysInMonth = DateTime.DaysInMonth(CInt(DatePart(DateInterval.Year, TheDate)), _
-                                                   CInt(DatePart(DateInterval.Month, TheDate)))
+            iNbrDaysInMonth = DateTime.DaysInMonth(DatePart(DateInterval.Year, TheDate), _
+                                                   DatePart(DateInterval.Month, TheDate))
             ' The first of the month is rebuilt as a string and parsed back so its weekday can be
             ' read.
-            sTheDate = CStr(CInt(DatePart(DateInterval.Month, TheDate))) & _
+            sTheDate = CStr(DatePart(DateInterval.Month, TheDate)) & _
                                                     "/01/" & _
-                                                    CStr(CInt(DatePart(DateInterval.Year, TheDate)))
+                                                    CStr(DatePart(DateInterval.Year, TheDate))
             dtDate = CDate(sTheDate)
             sMonthDayYearValue = dtDate.ToLongDateString
 
@@ -292,17 +292,14 @@ Partial Public Class frmEditFinal
 
             ' With an empty list the array still holds one leftover slot, so lookups are skipped
             ' and every day stays white.
-            If iNbrOfEntriesInExclusionListArray > CInt(0) Then
+            If iNbrOfEntriesInExclusionListArray > 0 Then
                 For Each myobject In myLblDays
                     ' Blank cells are padding outside the month and carry no date.
-                    If Not myobject.Text = "" And Not myobject.Text = CStr("00") Then
-                        'temporary insert for checking array
-                        sTheDate = CStr(ArrayForGenExclusions(0).ToShortDateString)
-
+                    If Not myobject.Text = "" And Not myobject.Text = "00" Then
                         ' The label text is already two digits, so this yields "#MM/dd/yyyy#" for
                         ' CDate.
                         sTheDate = "#" & _
-                                    CStr(Format(iMonthNbr, "00")) & _
+                                    Format(iMonthNbr, "00") & _
                                     "/" & _
                                     myobject.Text & _
                                     "/" & _
@@ -317,7 +314,7 @@ Partial Public Class frmEditFinal
                         iIndexLocnOfArrayEntry = Array.BinarySearch(ArrayForGenExclusions, _
                                                                     myLookUpDate)
 
-                        If iIndexLocnOfArrayEntry < CInt(0) Then
+                        If iIndexLocnOfArrayEntry < 0 Then
                             myobject.BackColor = Color.White
                         Else
                             myobject.BackColor = Color.Aqua
@@ -341,19 +338,19 @@ Partial Public Class frmEditFinal
             Dim iMonth As Integer
             Dim iYear As Integer
 
-            iYear = CInt(DatePart(DateInterval.Year, dtCurrentCalendarMonthYear))
-            iMonth = CInt(DatePart(DateInterval.Month, dtCurrentCalendarMonthYear))
+            iYear = DatePart(DateInterval.Year, dtCurrentCalendarMonthYear)
+            iMonth = DatePart(DateInterval.Month, dtCurrentCalendarMonthYear)
 
             ' Load moved the low boundary to January 1, so January of the low year is the earliest
             ' month shown.
-            If iYear = CInt(DatePart(DateInterval.Year, dtEditDateBoundaryLow)) And _
-                iMonth = CInt(DatePart(DateInterval.Month, dtEditDateBoundaryLow)) Then
+            If iYear = DatePart(DateInterval.Year, dtEditDateBoundaryLow) And _
+                iMonth = DatePart(DateInterval.Month, dtEditDateBoundaryLow) Then
                 Exit Sub
             End If
 
             ' The current date is always day 1 of a month, so adding months never clips the day.
             dtNewMonthYear = DateAdd(DateInterval.Month, _
-                                     CDbl(-1), _
+                                     -1, _
                                      dtCurrentCalendarMonthYear)
             dtCurrentCalendarMonthYear = dtNewMonthYear
             BuildCalendar(dtCurrentCalendarMonthYear)
@@ -368,18 +365,18 @@ Partial Public Class frmEditFinal
             Dim iMonth As Integer
             Dim iYear As Integer
 
-            iYear = CInt(DatePart(DateInterval.Year, dtCurrentCalendarMonthYear))
-            iMonth = CInt(DatePart(DateInterval.Month, dtCurrentCalendarMonthYear))
+            iYear = DatePart(DateInterval.Year, dtCurrentCalendarMonthYear)
+            iMonth = DatePart(DateInterval.Month, dtCurrentCalendarMonthYear)
 
             ' Load moved the high boundary to December 31, so December of the high year is the
             ' last month shown.
-            If iYear = CInt(DatePart(DateInterval.Year, dtEditDateBoundaryHigh)) And _
-                iMonth = CInt(DatePart(DateInterval.Month, dtEditDateBoundaryHigh)) Then
+            If iYear = DatePart(DateInterval.Year, dtEditDateBoundaryHigh) And _
+                iMonth = DatePart(DateInterval.Month, dtEditDateBoundaryHigh) Then
                 Exit Sub
             End If
 
             dtNewMonthYear = DateAdd(DateInterval.Month, _
-                                     CDbl(+1), _
+                                     1, _
                                      dtCurrentCalendarMonthYear)
             dtCurrentCalendarMonthYear = dtNewMonthYear
             BuildCalendar(dtCurrentCalendarMonthYear)
@@ -409,7 +406,7 @@ Partial Public Class frmEditFinal
         Dim i As Integer
 
         ' The first entry goes into the single existing slot, and the array is not resized.
-        If iNbrOfEntriesInExclusionListArray = CInt(0) Then
+        If iNbrOfEntriesInExclusionListArray = 0 Then
             ArrayForGenExclusions(0) = ThisDate
             iNbrOfEntriesInExclusionListArray = 1
             Exit Sub
@@ -467,7 +464,7 @@ Partial Public Class frmEditFinal
 
         ' With one entry left it must be ThisDate. The list drops to one empty slot and a count of
         ' zero, the state InsertIntoArray expects.
-        If iNbrOfEntriesInExclusionListArray < CInt(2) Then
+        If iNbrOfEntriesInExclusionListArray < 2 Then
             ReDim ArrayForGenExclusions(0)
             iNbrOfEntriesInExclusionListArray = 0
             Exit Sub
@@ -507,7 +504,7 @@ Partial Public Class frmEditFinal
                             ByVal e As System.EventArgs) Handles lbl01.Click
 
 
-        If Not lbl01.Text = "" And Not lbl01.Text = CStr("00") Then
+        If Not lbl01.Text = "" And Not lbl01.Text = "00" Then
             ' Month and year come from the month being shown and the day from the label text, in
             ' "#MM/dd/yyyy#" form.
             myLookUpDate = CDate("#" & _
@@ -520,7 +517,7 @@ Partial Public Class frmEditFinal
 
             iIndexLocnOfArrayEntry = Array.BinarySearch(ArrayForGenExclusions, _
                                                         myLookUpDate)
-            If iIndexLocnOfArrayEntry < CInt(0) Then
+            If iIndexLocnOfArrayEntry < 0 Then
                 lbl01.BackColor = Color.Aqua
                 InsertIntoArray(myLookUpDate)
             Else
@@ -537,7 +534,7 @@ Partial Public Class frmEditFinal
     Private Sub lbl02_Click(ByVal sender As System.Object, _
                             ByVal e As System.EventArgs) Handles lbl02.Click
 
-        If Not lbl02.Text = "" And Not lbl02.Text = CStr("00") Then
+        If Not lbl02.Text = "" And Not lbl02.Text = "00" Then
             myLookUpDate = CDate("#" & _
                         Format(DatePart(DateInterval.Month, dtCurrentCalendarMonthYear), "00") & _
                         "/" & _
@@ -548,7 +545,7 @@ Partial Public Class frmEditFinal
 
             iIndexLocnOfArrayEntry = Array.BinarySearch(ArrayForGenExclusions, _
                                                         myLookUpDate)
-            If iIndexLocnOfArrayEntry < CInt(0) Then
+            If iIndexLocnOfArrayEntry < 0 Then
                 lbl02.BackColor = Color.Aqua
                 InsertIntoArray(myLookUpDate)
             Else
@@ -562,7 +559,7 @@ Partial Public Class frmEditFinal
     Private Sub lbl03_Click(ByVal sender As System.Object, _
                             ByVal e As System.EventArgs) Handles lbl03.Click
 
-        If Not lbl03.Text = "" And Not lbl03.Text = CStr("00") Then
+        If Not lbl03.Text = "" And Not lbl03.Text = "00" Then
             myLookUpDate = CDate("#" & _
                 Format(DatePart(DateInterval.Month, dtCurrentCalendarMonthYear), "00") & _
                 "/" & _
@@ -573,7 +570,7 @@ Partial Public Class frmEditFinal
 
             iIndexLocnOfArrayEntry = Array.BinarySearch(ArrayForGenExclusions, _
                                                         myLookUpDate)
-            If iIndexLocnOfArrayEntry < CInt(0) Then
+            If iIndexLocnOfArrayEntry < 0 Then
                 lbl03.BackColor = Color.Aqua
                 InsertIntoArray(myLookUpDate)
             Else
@@ -586,7 +583,7 @@ Partial Public Class frmEditFinal
     Private Sub lbl04_Click(ByVal sender As System.Object, _
                             ByVal e As System.EventArgs) Handles lbl04.Click
 
-        If Not lbl04.Text = "" And Not lbl04.Text = CStr("00") Then
+        If Not lbl04.Text = "" And Not lbl04.Text = "00" Then
             myLookUpDate = CDate("#" & _
                         Format(DatePart(DateInterval.Month, dtCurrentCalendarMonthYear), "00") & _
                         "/" & _
@@ -597,7 +594,7 @@ Partial Public Class frmEditFinal
 
             iIndexLocnOfArrayEntry = Array.BinarySearch(ArrayForGenExclusions, _
                                                         myLookUpDate)
-            If iIndexLocnOfArrayEntry < CInt(0) Then
+            If iIndexLocnOfArrayEntry < 0 Then
                 lbl04.BackColor = Color.Aqua
                 InsertIntoArray(myLookUpDate)
             Else

@@ -49,7 +49,7 @@ Public Class frmEditGetFilename
                 End If
 
             Catch ex As Exception
-                InputFileError(sEditListFilename, ex.Message.ToString)
+                InputFileError(sEditListFilename, ex.Message)
                 sEditListFilename = ""
                 btnGetFilename.Focus()
             End Try
@@ -89,7 +89,7 @@ Public Class frmEditGetFilename
                 End If
 
             Catch ex As Exception
-                OutputFileError(sEditListSavename, ex.Message.ToString)
+                OutputFileError(sEditListSavename, ex.Message)
                 sEditListSavename = ""
                 btnSave.Focus()
             End Try
@@ -208,7 +208,7 @@ Public Class frmEditGetFilename
                 iNbrOfEntriesInExclusionListArray = ArrayForGenExclusions.Length
 
             Catch ex As Exception
-                InputFileError(sEditListFilename, ex.Message.ToString)
+                InputFileError(sEditListFilename, ex.Message)
                 ' Clearing the name forces the user to pick a file again before Continue can
                 ' succeed.
                 sEditListFilename = ""

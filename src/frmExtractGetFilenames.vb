@@ -46,7 +46,7 @@ Public Class frmExtractGetFilenames
                 btnGetFilename.Focus()
             End If
         Catch excp As Exception
-            InputFileError(sExtractionListFilename, excp.Message.ToString)
+            InputFileError(sExtractionListFilename, excp.Message)
             sExtractionListFilename = ""
         End Try
     End Sub
@@ -73,7 +73,7 @@ Public Class frmExtractGetFilenames
                 btnSave.Focus()
             End If
         Catch excp As Exception
-            OutputFileError(sExtractionListSavename, excp.Message.ToString)
+            OutputFileError(sExtractionListSavename, excp.Message)
             sExtractionListSavename = ""
             btnSave.Focus()
         End Try
@@ -142,7 +142,7 @@ Public Class frmExtractGetFilenames
                     End If
                 Loop
             Catch excp As Exception
-                InputFileError(sExtractionListFilename, excp.Message.ToString)
+                InputFileError(sExtractionListFilename, excp.Message)
                 ' The filename is cleared so the user must pick the source again.
                 sExtractionListFilename = ""
                 bTestError = True
@@ -152,7 +152,7 @@ Public Class frmExtractGetFilenames
             End Try
         Catch excp As Exception
             bTestError = True
-            InputFileError(sExtractionListFilename, excp.Message.ToString)
+            InputFileError(sExtractionListFilename, excp.Message)
         End Try
         If bTestError = True Then
             btnGetFilename.Focus()

@@ -55,7 +55,7 @@ Public Class frmExtractOptions
             iStreamReader.Close()
         Catch ex As Exception
             ' report error
-            InputFileError(sExtractionListFilename, ex.Message.ToString)
+            InputFileError(sExtractionListFilename, ex.Message)
             btnCancel.Focus()
             Exit Sub
         End Try
@@ -190,7 +190,7 @@ getNextrecord:
         Catch ex As Exception
 
             ' report error
-            InputFileError(sExtractionListFilename, ex.Message.ToString)
+            InputFileError(sExtractionListFilename, ex.Message)
             Try
                 ' = close both files, so the extraction file can be deleted =
                 iStreamReader.Close()

@@ -137,7 +137,7 @@ Partial Public Class frmGenFinal
 
             ' sOutputFileName may still be empty here if the dialog failed before a name was
             ' chosen.
-            OutputFileError(sOutputFileName, ex.Message.ToString)
+            OutputFileError(sOutputFileName, ex.Message)
             sOutputFileName = ""
             Me.btnCancel.Focus()
             Exit Sub
@@ -192,7 +192,7 @@ Partial Public Class frmGenFinal
 
 
             Catch ex As Exception
-                OutputFileError(sOutputFileName, ex.Message.ToString)
+                OutputFileError(sOutputFileName, ex.Message)
                 myEOLErrCtrl = False
                 Me.btnCancel.Focus()
             Finally
@@ -218,7 +218,7 @@ Partial Public Class frmGenFinal
 
         Catch ex As Exception
 
-            OutputFileError(sOutputFileName, ex.Message.ToString)
+            OutputFileError(sOutputFileName, ex.Message)
             sOutputFileName = ""
             Me.btnCancel.Focus()
             Exit Sub

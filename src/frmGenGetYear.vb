@@ -113,7 +113,7 @@ Partial Public Class frmGenGetYear
 
             Case 48 To 57       ' only digits 0,1,2,...,9
                 Dim strLiteral As String = tbYear.Text
-                strLiteral = strLiteral + CStr(Chr(intKey))
+                strLiteral = strLiteral + Chr(intKey)
                 If Not IsNumeric(strLiteral) Then
                     e.Handled = True
                 Else

@@ -86,7 +86,7 @@ Public Class frmGenOptions
             iNbrOfDaysInYear = 365
         End If
         For iCounter = 1 To iNbrOfDaysInYear
-            strTempString = InThisYear.ToLongDateString.ToString
+            strTempString = InThisYear.ToLongDateString
             ' The weekday is read from the first three letters of the long date string. This only
             ' matches when the current culture's long date format begins with the English weekday
             ' name.
@@ -116,7 +116,7 @@ Public Class frmGenOptions
             iNbrOfDaysInYear = 365
         End If
         For iCounter = 1 To iNbrOfDaysInYear
-            strTempString = InThisYear.ToLongDateString.ToString
+            strTempString = InThisYear.ToLongDateString
             If strTempString.Substring(0, 3).ToLower = "sat" Then
                 ArrayInsert(InThisYear)
                 tmpWorkDayIndicator = True

@@ -220,7 +220,7 @@ Public Class frmShowDateDetails
 
                     ' Day numbers are two-digit text, for example "07". Later passes parse this
                     ' text back into an integer.
-                    ctrl.Text = CStr(Format(CInt(iWkStart), "00"))
+                    ctrl.Text = Format(iWkStart, "00")
                     If iWkStart > iDays Then
                         ctrl.Text = ""
                     End If
@@ -230,7 +230,7 @@ Public Class frmShowDateDetails
                 strWkStart = "Mon"
                 iWkStart = 0
                 For Each ctrl As Label In myLblDays
-                    ctrl.Text = CStr(Format(CInt(iWkStart), "00"))
+                    ctrl.Text = Format(iWkStart, "00")
                     If iWkStart = 0 Then
                         ctrl.Text = ""
                     End If
@@ -243,7 +243,7 @@ Public Class frmShowDateDetails
                 strWkStart = "Tue"
                 iWkStart = -1
                 For Each ctrl As Label In myLblDays
-                    ctrl.Text = CStr(Format(CInt(iWkStart), "00"))
+                    ctrl.Text = Format(iWkStart, "00")
                     If iWkStart < 1 Then
                         ctrl.Text = ""
                     End If
@@ -256,7 +256,7 @@ Public Class frmShowDateDetails
                 strWkStart = "Wed"
                 iWkStart = -2
                 For Each ctrl As Label In myLblDays
-                    ctrl.Text = CStr(Format(CInt(iWkStart), "00"))
+                    ctrl.Text = Format(iWkStart, "00")
                     If iWkStart < 1 Then
                         ctrl.Text = ""
                     End If
@@ -269,7 +269,7 @@ Public Class frmShowDateDetails
                 strWkStart = "Thu"
                 iWkStart = -3
                 For Each ctrl As Label In myLblDays
-                    ctrl.Text = CStr(Format(CInt(iWkStart), "00"))
+                    ctrl.Text = Format(iWkStart, "00")
                     If iWkStart < 1 Then
                         ctrl.Text = ""
                     End If
@@ -282,7 +282,7 @@ Public Class frmShowDateDetails
                 strWkStart = "Fri"
                 iWkStart = -4
                 For Each ctrl As Label In myLblDays
-                    ctrl.Text = CStr(Format(CInt(iWkStart), "00"))
+                    ctrl.Text = Format(iWkStart, "00")
                     If iWkStart < 1 Then
                         ctrl.Text = ""
                     End If
@@ -295,7 +295,7 @@ Public Class frmShowDateDetails
                 strWkStart = "Sat"
                 iWkStart = -5
                 For Each ctrl As Label In myLblDays
-                    ctrl.Text = CStr(Format(CInt(iWkStart), "00"))
+                    ctrl.Text = Format(iWkStart, "00")
                     If iWkStart < 1 Then
                         ctrl.Text = ""
                     End If
