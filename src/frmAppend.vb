@@ -392,7 +392,7 @@ L1:
             ' file is deleted.
             If blnEmptyFile = True Then
                 MsgBox("Error." & vbCrLf & vbCrLf & sGetFile1Path & vbCrLf & vbCrLf & _
-                    "No dates in file.", 48, Nothing)
+                    "No dates in file.", MsgBoxStyle.Exclamation, Nothing)
                 blnInputFileError = True
                 btnGetFile1.Focus()
             Else
@@ -465,7 +465,7 @@ L1:
                 ' File 2 counts as holding dates once its first date line parses.
                 If blnEmptyFile = True Then
                     MsgBox("Error." & vbCrLf & vbCrLf & sGetFile2Path & vbCrLf & vbCrLf & _
-                        "No dates in file.", 48, Nothing)
+                        "No dates in file.", MsgBoxStyle.Exclamation, Nothing)
                     blnInputFileError = True
                     btnGetFile2.Focus()
                 End If

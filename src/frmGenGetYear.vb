@@ -108,7 +108,7 @@ Partial Public Class frmGenGetYear
 
         Select Case intKey
 
-            Case 8              ' backspace
+            Case Keys.Back
                 e.Handled = False
 
             Case 48 To 57       ' only digits 0,1,2,...,9
