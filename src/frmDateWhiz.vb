@@ -195,16 +195,13 @@ Partial Public Class frmDateWhiz
         'Called subroutines: none
         'Output:
         '================================================================================
-        Dim sTempSaveSettingsString As String
-
         modMiscellaneous.blnToolTipsAreActive = True
         Me.mnuitmTurnOn.Checked = True
         Me.mnuitmTurnOff.Checked = False
         Me.ToolTip1.Active = True
-        sTempSaveSettingsString = "on"
         ' Stored with SaveSetting under application "DateWhiz", section "General", key "Helptips".
         ' Turn off writes "off" to the same key.
-        SaveSetting("DateWhiz", "General", "Helptips", sTempSaveSettingsString)
+        SaveSetting("DateWhiz", "General", "Helptips", "on")
 
     End Sub
 
@@ -215,14 +212,11 @@ Partial Public Class frmDateWhiz
         'Called subroutines: none
         'Output:
         '================================================================================
-        Dim sTempSaveSettingsString As String
-
         modMiscellaneous.blnToolTipsAreActive = False
         Me.mnuitmTurnOn.Checked = False
         Me.mnuitmTurnOff.Checked = True
         Me.ToolTip1.Active = False
-        sTempSaveSettingsString = "off"
-        SaveSetting("DateWhiz", "General", "Helptips", sTempSaveSettingsString)
+        SaveSetting("DateWhiz", "General", "Helptips", "off")
 
     End Sub
 
@@ -798,9 +792,6 @@ Partial Public Class frmDateWhiz
 
             'Populate all form labels---all labels are static options except for lblLongDate, DateString
             DateString = benchmarkDate.ToLongDateString
-            FormShowDateDetailsFrm.lblLongDate.Text = DateString
-
-            'Populate all form labels---all labels are static options except for lblLongDate, DateString
             FormShowDateDetailsFrm.lblLongDate.Text = DateString
 
             FormShowDateDetailsFrm.lblDesc01.Text = "Processing ""base date"""
@@ -1607,10 +1598,7 @@ Partial Public Class frmDateWhiz
         '--------------------------------------
 
         Try
-            Dim sTextToMakeClipboard As String
-            sTextToMakeClipboard = modMiscellaneous.dtDateBoundaryLow.ToLongDateString
-
-            System.Windows.Forms.Clipboard.SetDataObject(sTextToMakeClipboard)
+            System.Windows.Forms.Clipboard.SetDataObject(modMiscellaneous.dtDateBoundaryLow.ToLongDateString)
         Catch
         End Try
 
@@ -1625,10 +1613,7 @@ Partial Public Class frmDateWhiz
         '--------------------------------------
 
         Try
-            Dim sTextToMakeClipboard As String
-            sTextToMakeClipboard = modMiscellaneous.dtDateBoundaryHigh.ToLongDateString
-
-            System.Windows.Forms.Clipboard.SetDataObject(sTextToMakeClipboard)
+            System.Windows.Forms.Clipboard.SetDataObject(modMiscellaneous.dtDateBoundaryHigh.ToLongDateString)
         Catch
         End Try
 

@@ -334,7 +334,6 @@ Partial Public Class frmEditFinal
                               ByVal e As System.EventArgs) Handles btnBack.Click
         ' Errors here are swallowed and the current month stays shown.
         Try
-            Dim dtNewMonthYear As Date
             Dim iMonth As Integer
             Dim iYear As Integer
 
@@ -349,10 +348,7 @@ Partial Public Class frmEditFinal
             End If
 
             ' The current date is always day 1 of a month, so adding months never clips the day.
-            dtNewMonthYear = DateAdd(DateInterval.Month, _
-                                     -1, _
-                                     dtCurrentCalendarMonthYear)
-            dtCurrentCalendarMonthYear = dtNewMonthYear
+            dtCurrentCalendarMonthYear = DateAdd(DateInterval.Month, -1, dtCurrentCalendarMonthYear)
             BuildCalendar(dtCurrentCalendarMonthYear)
 
         Catch ex As Exception
@@ -361,7 +357,6 @@ Partial Public Class frmEditFinal
     Private Sub btnForward_Click(ByVal sender As System.Object, _
                                  ByVal e As System.EventArgs) Handles btnForward.Click
         Try
-            Dim dtNewMonthYear As Date
             Dim iMonth As Integer
             Dim iYear As Integer
 
@@ -375,10 +370,7 @@ Partial Public Class frmEditFinal
                 Exit Sub
             End If
 
-            dtNewMonthYear = DateAdd(DateInterval.Month, _
-                                     1, _
-                                     dtCurrentCalendarMonthYear)
-            dtCurrentCalendarMonthYear = dtNewMonthYear
+            dtCurrentCalendarMonthYear = DateAdd(DateInterval.Month, 1, dtCurrentCalendarMonthYear)
             BuildCalendar(dtCurrentCalendarMonthYear)
 
         Catch ex As Exception

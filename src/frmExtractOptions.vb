@@ -26,10 +26,7 @@ Public Class frmExtractOptions
 
         ' = ask user to confirm the selected cut-off date =
 
-        Dim vbans
-
-        vbans = MsgBox("Please verify cut-off date desired is: " & DateTimePicker1.Value.ToShortDateString(), MsgBoxStyle.YesNo)
-        If vbans = vbNo Then
+        If MsgBox("Please verify cut-off date desired is: " & DateTimePicker1.Value.ToShortDateString(), MsgBoxStyle.YesNo) = vbNo Then
             DateTimePicker1.Focus()
             Exit Sub
         End If

@@ -299,8 +299,7 @@ Partial Public Class frmGenFinal
 
                 ' The current month date is always the 1st, so DateAdd never has to clamp the day
                 ' when stepping months.
-                Dim dtPriorMonth As Date = DateAdd(DateInterval.Month, -1, dtCurrentCalendarMonthYear)
-                dtCurrentCalendarMonthYear = dtPriorMonth
+                dtCurrentCalendarMonthYear = DateAdd(DateInterval.Month, -1, dtCurrentCalendarMonthYear)
 
                 '### Rebuild calendar
                 Call BuildCalendar(dtCurrentCalendarMonthYear)
@@ -325,8 +324,7 @@ Partial Public Class frmGenFinal
                 Return
             Else
 
-                Dim dtNextMonth As Date = DateAdd(DateInterval.Month, 1, dtCurrentCalendarMonthYear)
-                dtCurrentCalendarMonthYear = dtNextMonth
+                dtCurrentCalendarMonthYear = DateAdd(DateInterval.Month, 1, dtCurrentCalendarMonthYear)
 
                 '### Rebuild calendar
                 Call BuildCalendar(dtCurrentCalendarMonthYear)

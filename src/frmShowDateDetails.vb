@@ -468,21 +468,19 @@ Public Class frmShowDateDetails
     ''' </summary>
     Private Sub btnBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBack.Click
         Try
-            Dim dtGoingBack As Date
-            Dim iCompare3 As Integer
-            Dim iCompare4 As Integer
+            Dim iYear As Integer
+            Dim iMonth As Integer
 
-            iCompare3 = DatePart(DateInterval.Year, dtCurrentCalendarMonthYear)
-            iCompare4 = DatePart(DateInterval.Month, dtCurrentCalendarMonthYear)
+            iYear = DatePart(DateInterval.Year, dtCurrentCalendarMonthYear)
+            iMonth = DatePart(DateInterval.Month, dtCurrentCalendarMonthYear)
 
-            If iCompare3 = DatePart(DateInterval.Year, dtCompareDateBoundaryLow) And iCompare4 = DatePart(DateInterval.Month, dtCompareDateBoundaryLow) Then
+            If iYear = DatePart(DateInterval.Year, dtCompareDateBoundaryLow) And iMonth = DatePart(DateInterval.Month, dtCompareDateBoundaryLow) Then
                 Exit Sub
             End If
 
             ' DateAdd clamps the day. For example, the 31st stepped into a 30-day month becomes
             ' the 30th. Only the month and year are used, so this is harmless.
-            dtGoingBack = DateAdd(DateInterval.Month, -1, dtCurrentCalendarMonthYear)
-            dtCurrentCalendarMonthYear = dtGoingBack
+            dtCurrentCalendarMonthYear = DateAdd(DateInterval.Month, -1, dtCurrentCalendarMonthYear)
             BuildCalendar(dtCurrentCalendarMonthYear)
         Catch
         End Try
@@ -493,19 +491,17 @@ Public Class frmShowDateDetails
     ''' </summary>
     Private Sub btnForward_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnForward.Click
         Try
-            Dim dtGoingForward As Date
-            Dim iCompare3 As Integer
-            Dim iCompare4 As Integer
+            Dim iYear As Integer
+            Dim iMonth As Integer
 
-            iCompare3 = DatePart(DateInterval.Year, dtCurrentCalendarMonthYear)
-            iCompare4 = DatePart(DateInterval.Month, dtCurrentCalendarMonthYear)
+            iYear = DatePart(DateInterval.Year, dtCurrentCalendarMonthYear)
+            iMonth = DatePart(DateInterval.Month, dtCurrentCalendarMonthYear)
 
-            If iCompare3 = DatePart(DateInterval.Year, dtCompareDateBoundaryHigh) And iCompare4 = DatePart(DateInterval.Month, dtCompareDateBoundaryHigh) Then
+            If iYear = DatePart(DateInterval.Year, dtCompareDateBoundaryHigh) And iMonth = DatePart(DateInterval.Month, dtCompareDateBoundaryHigh) Then
                 Exit Sub
             End If
 
-            dtGoingForward = DateAdd(DateInterval.Month, 1, dtCurrentCalendarMonthYear)
-            dtCurrentCalendarMonthYear = dtGoingForward
+            dtCurrentCalendarMonthYear = DateAdd(DateInterval.Month, 1, dtCurrentCalendarMonthYear)
             BuildCalendar(dtCurrentCalendarMonthYear)
         Catch
         End Try
