@@ -298,22 +298,22 @@ L1:
         '
         ' Check availability of input files
         '
-        Dim blnFlag As Boolean
-        ' blnFlag records how far the open test got. False when an exception is caught means file
-        ' 1 failed, true means file 2 failed.
-        blnFlag = False      'Assume file 1 available
+        Dim blnFile1Opened As Boolean
+        ' blnFile1Opened records how far the open test got. False when an exception is caught means
+        ' file 1 failed, true means file 2 failed.
+        blnFile1Opened = False
         Dim ParticipantFile1Test As System.IO.StreamReader = Nothing
         Try
             Dim work1 As New System.IO.FileStream(sGetFile1Path, System.IO.FileMode.Open, System.IO.FileAccess.Read)
             ParticipantFile1Test = New System.IO.StreamReader(work1)
-            blnFlag = True
+            blnFile1Opened = True
             Dim work2 As New System.IO.FileStream(sGetFile2Path, System.IO.FileMode.Open, System.IO.FileAccess.Read)
             Dim ParticipantFile2Test As System.IO.StreamReader = New System.IO.StreamReader(work2)
             ParticipantFile1Test.Close()
             ParticipantFile2Test.Close()
         Catch eAvail As Exception
             If Not ParticipantFile1Test Is Nothing Then ParticipantFile1Test.Close()
-            If blnFlag = False Then
+            If blnFile1Opened = False Then
                 InputFileError(sGetFile1Path, eAvail.Message)
                 btnGetFile1.Focus()
             Else

@@ -24,7 +24,7 @@ Partial Public Class frmDateWhiz
 
         'Output:
         '================================================================================
-        Dim strMsg As String
+        Dim strPath As String
         Dim ExistsB As Boolean = False
 
         'locate DateWhiz help file. if absent, disable help menu item
@@ -34,15 +34,15 @@ Partial Public Class frmDateWhiz
             ' GetCurrentDirectory gives the working directory, which need not be the executable's
             ' folder. Finding DateWhiz.exe there is taken as proof that this is the install folder
             ' before looking for the help page beside it.
-            strMsg = modMiscellaneous.sStartupCurrentDirectoryPath + "\DateWhiz.exe"
+            strPath = modMiscellaneous.sStartupCurrentDirectoryPath + "\DateWhiz.exe"
 
-            ExistsB = System.IO.File.Exists(strMsg)
+            ExistsB = System.IO.File.Exists(strPath)
 
 
             If ExistsB = True Then
                 'DateWhiz exe exists
-                strMsg = modMiscellaneous.sStartupCurrentDirectoryPath + "\DateWhiz.htm"
-                ExistsB = System.IO.File.Exists(strMsg)
+                strPath = modMiscellaneous.sStartupCurrentDirectoryPath + "\DateWhiz.htm"
+                ExistsB = System.IO.File.Exists(strPath)
 
                 If ExistsB = True Then
                     'do not disable help menu item
@@ -914,12 +914,12 @@ Partial Public Class frmDateWhiz
         Dim ds1 As System.IO.StreamReader
         Dim fs1 As System.IO.FileStream
         Dim strTemp1 As String
-        Dim sYear1 As String
+        Dim sDate1 As String
         Dim blnErrorHasBeenEncountered As Boolean = False
         Dim tempDate1 As Date
         Dim tempDate2 As Date
         Dim exclusionArrayListLocal As System.Collections.ArrayList = New System.Collections.ArrayList(20)
-        Dim ListCount As Integer
+        Dim iListYear As Integer
         Dim LoopCountB As Integer
         Dim iPlanYear As Integer
 
@@ -1055,9 +1055,9 @@ Partial Public Class frmDateWhiz
                             'make act date of line(s) from exclusion list
                             'process all records in input exclusion list
                             '------------------------------------------------
-                            sYear1 = strTemp1.Substring(0, 10)
+                            sDate1 = strTemp1.Substring(0, 10)
                             Try
-                                tempDate1 = CDate(sYear1)
+                                tempDate1 = CDate(sDate1)
                             Catch
                                 blnErrorHasBeenEncountered = True
                             End Try
@@ -1065,7 +1065,7 @@ Partial Public Class frmDateWhiz
                             If blnErrorHasBeenEncountered = True Then
                                 Throw New System.Exception( _
                                     "Exclusion List contains an invalid date." & _
-                                    vbCrLf & vbCrLf & sYear1)
+                                    vbCrLf & vbCrLf & sDate1)
                             End If
 
                             'Verify this list is in ascending sequence--else exit method
@@ -1166,7 +1166,7 @@ Partial Public Class frmDateWhiz
         '-----------------
         'validate that the years in the list have no gaps
 
-        ListCount = 0
+        iListYear = 0
         LoopCountB = 0
         iPlanYear = DatePart(DateInterval.Year, CType(exclusionArrayListLocal.Item(exclusionArrayListLocal.Count - 1), Date))
 
@@ -1175,12 +1175,12 @@ Partial Public Class frmDateWhiz
         ' 2007 may follow. Since the list is ascending, the year never rises on the way down.
         For LoopCountB = exclusionArrayListLocal.Count - 1 To 0 Step -1
 
-            ListCount = DatePart(DateInterval.Year, CType(exclusionArrayListLocal.Item(LoopCountB), Date))
+            iListYear = DatePart(DateInterval.Year, CType(exclusionArrayListLocal.Item(LoopCountB), Date))
 
-            If ListCount = iPlanYear Then
+            If iListYear = iPlanYear Then
                 'its all right
-            ElseIf ListCount = iPlanYear - 1 Then
-                iPlanYear = ListCount
+            ElseIf iListYear = iPlanYear - 1 Then
+                iPlanYear = iListYear
             Else
                 MsgBox("Exclusion List contains a ""Year"" gap (which is not allowed)." & vbCrLf & vbCrLf & _
                        Format(exclusionArrayListLocal.Item(LoopCountB), "") & vbCrLf & vbCrLf & _
@@ -1403,7 +1403,7 @@ Partial Public Class frmDateWhiz
         Dim tempDate As Date
         Dim YearFromDate As Integer
         Dim DateString As String
-        Dim StartingPositionForSlashN As Integer
+        Dim iSeparatorPosition As Integer
         Dim tempString2 As String
         Dim tempString3 As String
         Dim loopCounter As Integer
@@ -1431,7 +1431,7 @@ Partial Public Class frmDateWhiz
 
         PlanYearB = False
         ' Format "0000" pads the year to four digits.
-        Dim fileNameArr As String = "Exclusion list dates for year: " & _
+        Dim sDatesMessage As String = "Exclusion list dates for year: " & _
                 Format(modMiscellaneous.iViewThisPlanYear, "0000") & "    " & vbCrLf & vbCrLf & _
                 modMiscellaneous.sExclusionListPathAndFilename & _
                 vbCrLf & vbCrLf
@@ -1448,12 +1448,12 @@ Partial Public Class frmDateWhiz
 
                 ' Takes month and day from the en-US long date. The pattern "dddd, MMMM d, yyyy"
                 ' becomes " MMMM d, yyyy" after the first space, then " MMMM d" up to the comma.
-                StartingPositionForSlashN = DateString.IndexOf(" ")
-                tempString2 = DateString.Substring(StartingPositionForSlashN)
-                StartingPositionForSlashN = tempString2.IndexOf(",")
-                tempString3 = tempString2.Substring(0, StartingPositionForSlashN)
+                iSeparatorPosition = DateString.IndexOf(" ")
+                tempString2 = DateString.Substring(iSeparatorPosition)
+                iSeparatorPosition = tempString2.IndexOf(",")
+                tempString3 = tempString2.Substring(0, iSeparatorPosition)
 
-                fileNameArr = fileNameArr & tempString3 & vbCrLf
+                sDatesMessage = sDatesMessage & tempString3 & vbCrLf
             End If
         Next
 
@@ -1466,7 +1466,7 @@ Partial Public Class frmDateWhiz
                     MsgBox(msgLocal & vbCrLf & vbCrLf & _
                         "Suggest using exclusion list ""Copy to clipboard"" feature, and then pasting into a temporary NotePad document.", MsgBoxStyle.Information)
                 Else
-                    MsgBox(fileNameArr, MsgBoxStyle.Information)
+                    MsgBox(sDatesMessage, MsgBoxStyle.Information)
                 End If
             Else
                 MsgBox("No exclusion list years match the year input.", _

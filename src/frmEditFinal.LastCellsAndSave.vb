@@ -6,7 +6,7 @@ Partial Public Class frmEditFinal
     Friend WithEvents lbl41 As System.Windows.Forms.Label
 
     Private myLblDays As New Collection
-    Dim myobject As Label
+    Dim myLblDay As Label
 
     Private Sub lbl41_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbl41.Click
         If lbl41.Text <> "" And lbl41.Text <> "00" Then
@@ -138,14 +138,14 @@ Partial Public Class frmEditFinal
         Try
 
             ' Only dates on this month's labels are removed. Exclusions in other months stay.
-            For Each myobject In myLblDays
-                If myobject.Text <> "" And myobject.Text <> "00" Then
-                    myLookUpDate = CDate("#" & Format(DatePart(DateInterval.Month, dtCurrentCalendarMonthYear), "00") & "/" & myobject.Text & "/" & Format(DatePart(DateInterval.Year, dtCurrentCalendarMonthYear), "0000") & "#")
+            For Each myLblDay In myLblDays
+                If myLblDay.Text <> "" And myLblDay.Text <> "00" Then
+                    myLookUpDate = CDate("#" & Format(DatePart(DateInterval.Month, dtCurrentCalendarMonthYear), "00") & "/" & myLblDay.Text & "/" & Format(DatePart(DateInterval.Year, dtCurrentCalendarMonthYear), "0000") & "#")
                     iIndexLocnOfArrayEntry = Array.BinarySearch(ArrayForGenExclusions, myLookUpDate)
 
                     If iIndexLocnOfArrayEntry >= 0 Then
                         DeleteFromArray(myLookUpDate)
-                        myobject.BackColor = Color.White
+                        myLblDay.BackColor = Color.White
                     End If
                 End If
             Next

@@ -166,10 +166,10 @@ Partial Public Class frmEditFinal
             If sMonthDayYearValue.StartsWith("Sun") Then
                 sMonthAndYear = "Sun"
                 iDayNbr = 1
-                For Each myobject In myLblDays
-                    myobject.Text = Format(iDayNbr, "00")
+                For Each myLblDay In myLblDays
+                    myLblDay.Text = Format(iDayNbr, "00")
                     If iDayNbr > iNbrDaysInMonth Then
-                        myobject.Text = ""
+                        myLblDay.Text = ""
                     Else
                     End If
                     iDayNbr = iDayNbr + 1
@@ -177,14 +177,14 @@ Partial Public Class frmEditFinal
             ElseIf sMonthDayYearValue.StartsWith("Mon") Then
                 sMonthAndYear = "Mon"
                 iDayNbr = 0
-                For Each myobject In myLblDays
-                    myobject.Text = Format(iDayNbr, "00")
+                For Each myLblDay In myLblDays
+                    myLblDay.Text = Format(iDayNbr, "00")
                     If iDayNbr = 0 Then
-                        myobject.Text = ""
+                        myLblDay.Text = ""
                     Else
                     End If
                     If iDayNbr > iNbrDaysInMonth Then
-                        myobject.Text = ""
+                        myLblDay.Text = ""
                     Else
                     End If
                     iDayNbr = iDayNbr + 1
@@ -192,14 +192,14 @@ Partial Public Class frmEditFinal
             ElseIf sMonthDayYearValue.StartsWith("Tue") Then
                 sMonthAndYear = "Tue"
                 iDayNbr = -1
-                For Each myobject In myLblDays
-                    myobject.Text = Format(iDayNbr, "00")
+                For Each myLblDay In myLblDays
+                    myLblDay.Text = Format(iDayNbr, "00")
                     If iDayNbr < 1 Then
-                        myobject.Text = ""
+                        myLblDay.Text = ""
                     Else
                     End If
                     If iDayNbr > iNbrDaysInMonth Then
-                        myobject.Text = ""
+                        myLblDay.Text = ""
                     Else
                     End If
                     iDayNbr = iDayNbr + 1
@@ -207,14 +207,14 @@ Partial Public Class frmEditFinal
             ElseIf sMonthDayYearValue.StartsWith("Wed") Then
                 sMonthAndYear = "Wed"
                 iDayNbr = -2
-                For Each myobject In myLblDays
-                    myobject.Text = Format(iDayNbr, "00")
+                For Each myLblDay In myLblDays
+                    myLblDay.Text = Format(iDayNbr, "00")
                     If iDayNbr < 1 Then
-                        myobject.Text = ""
+                        myLblDay.Text = ""
                     Else
                     End If
                     If iDayNbr > iNbrDaysInMonth Then
-                        myobject.Text = ""
+                        myLblDay.Text = ""
                     Else
                     End If
                     iDayNbr = iDayNbr + 1
@@ -222,14 +222,14 @@ Partial Public Class frmEditFinal
             ElseIf sMonthDayYearValue.StartsWith("Thu") Then
                 sMonthAndYear = "Thu"
                 iDayNbr = -3
-                For Each myobject In myLblDays
-                    myobject.Text = Format(iDayNbr, "00")
+                For Each myLblDay In myLblDays
+                    myLblDay.Text = Format(iDayNbr, "00")
                     If iDayNbr < 1 Then
-                        myobject.Text = ""
+                        myLblDay.Text = ""
                     Else
                     End If
                     If iDayNbr > iNbrDaysInMonth Then
-                        myobject.Text = ""
+                        myLblDay.Text = ""
                     Else
                     End If
                     iDayNbr = iDayNbr + 1
@@ -237,14 +237,14 @@ Partial Public Class frmEditFinal
             ElseIf sMonthDayYearValue.StartsWith("Fri") Then
                 sMonthAndYear = "Fri"
                 iDayNbr = -4
-                For Each myobject In myLblDays
-                    myobject.Text = Format(iDayNbr, "00")
+                For Each myLblDay In myLblDays
+                    myLblDay.Text = Format(iDayNbr, "00")
                     If iDayNbr < 1 Then
-                        myobject.Text = ""
+                        myLblDay.Text = ""
                     Else
                     End If
                     If iDayNbr > iNbrDaysInMonth Then
-                        myobject.Text = ""
+                        myLblDay.Text = ""
                     Else
                     End If
                     iDayNbr = iDayNbr + 1
@@ -252,14 +252,14 @@ Partial Public Class frmEditFinal
             ElseIf sMonthDayYearValue.StartsWith("Sat") Then
                 sMonthAndYear = "Sat"
                 iDayNbr = -5
-                For Each myobject In myLblDays
-                    myobject.Text = Format(iDayNbr, "00")
+                For Each myLblDay In myLblDays
+                    myLblDay.Text = Format(iDayNbr, "00")
                     If iDayNbr < 1 Then
-                        myobject.Text = ""
+                        myLblDay.Text = ""
                     Else
                     End If
                     If iDayNbr > iNbrDaysInMonth Then
-                        myobject.Text = ""
+                        myLblDay.Text = ""
                     Else
                     End If
                     iDayNbr = iDayNbr + 1
@@ -268,20 +268,20 @@ Partial Public Class frmEditFinal
 
             ' All highlighting is cleared first, so cells do not keep colours from the month shown
             ' before.
-            For Each myobject In myLblDays
-                myobject.BackColor = Color.White
+            For Each myLblDay In myLblDays
+                myLblDay.BackColor = Color.White
             Next
 
             'Trow in coercing the last 7 blocks of the calendar to black backgromnd 
             '(to give the calendar some depth).
             iDayNbr = 0
-            For Each myobject In myLblDays
+            For Each myLblDay In myLblDays
                 iDayNbr = iDayNbr + 1
                 ' The 36th cell is the first cell of the sixth row. It is blank only when the
                 ' month ends within five rows. For example, a 30-day month starting on Sunday
                 ' fills cells 1 to 30, leaves 31 to 35 white and turns 36 to 42 black.
-                If iDayNbr = 36 AndAlso myobject.Text = "" Then
-                    myobject.BackColor = Color.Black
+                If iDayNbr = 36 AndAlso myLblDay.Text = "" Then
+                    myLblDay.BackColor = Color.Black
                     ' Stepping the counter back keeps it at 36 for every later cell. So once the
                     ' 36th cell is blank, the whole sixth row turns black. If the 36th cell holds
                     ' a day, the counter passes 36 and no cell is blackened.
@@ -293,15 +293,15 @@ Partial Public Class frmEditFinal
             ' With an empty list the array still holds one leftover slot, so lookups are skipped
             ' and every day stays white.
             If iNbrOfEntriesInExclusionListArray > 0 Then
-                For Each myobject In myLblDays
+                For Each myLblDay In myLblDays
                     ' Blank cells are padding outside the month and carry no date.
-                    If Not myobject.Text = "" And Not myobject.Text = "00" Then
+                    If Not myLblDay.Text = "" And Not myLblDay.Text = "00" Then
                         ' The label text is already two digits, so this yields "#MM/dd/yyyy#" for
                         ' CDate.
                         sTheDate = "#" & _
                                     Format(iMonthNbr, "00") & _
                                     "/" & _
-                                    myobject.Text & _
+                                    myLblDay.Text & _
                                     "/" & _
                                     Format(iYearNbr, "0000") & _
                                     "#"
@@ -315,9 +315,9 @@ Partial Public Class frmEditFinal
                                                                     myLookUpDate)
 
                         If iIndexLocnOfArrayEntry < 0 Then
-                            myobject.BackColor = Color.White
+                            myLblDay.BackColor = Color.White
                         Else
-                            myobject.BackColor = Color.Aqua
+                            myLblDay.BackColor = Color.Aqua
                         End If
                     End If
                 Next

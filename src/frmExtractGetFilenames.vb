@@ -80,7 +80,7 @@ Public Class frmExtractGetFilenames
     End Sub
 
     Private Sub btnContinue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnContinue.Click
-        Dim fstContract As System.IO.FileStream
+        Dim fsFile As System.IO.FileStream
         Dim strmRead As System.IO.StreamReader
         Dim iRecCnt As Integer
         If sExtractionListFilename = "" Then
@@ -111,8 +111,8 @@ Public Class frmExtractGetFilenames
         Try
             ' An open failure is handled by the outer Catch. The reader is not yet created at that
             ' point, so the inner Finally is not reached.
-            fstContract = New System.IO.FileStream(sExtractionListFilename, IO.FileMode.Open, IO.FileAccess.Read)
-            strmRead = New System.IO.StreamReader(fstContract)
+            fsFile = New System.IO.FileStream(sExtractionListFilename, IO.FileMode.Open, IO.FileAccess.Read)
+            strmRead = New System.IO.StreamReader(fsFile)
             iRecCnt = 0
             Try
                 Dim sLine As String

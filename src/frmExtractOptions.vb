@@ -13,7 +13,7 @@ Public Class frmExtractOptions
         ' The output from this procedure is file containing "extracted" records.
         ' -----------------------------------------------------------------------------------------------
         ' = initialisation =
-        Dim blnSW2 As Boolean
+        Dim blnCopySwitch As Boolean
         Dim otw As IO.StreamWriter
         Dim oFS As IO.FileStream
         Dim newrecord As String = ""
@@ -94,9 +94,9 @@ Public Class frmExtractOptions
             ' The Begin and End markers share one timestamp taken at the start of the run.
             otw.WriteLine(newrecordMarker & " " & " Begin")
 
-            ' = initially at beginning of list before any record is read, we need to set the copy switch blnSW2 =
+            ' = initially at beginning of list before any record is read, we need to set the copy switch blnCopySwitch =
 
-            blnSW2 = SetCopySwitchState(dtextractedFileDate, dtcutoffdate)
+            blnCopySwitch = SetCopySwitchState(dtextractedFileDate, dtcutoffdate)
 
             ' = for each record ... =
             Do While iStreamReader.Peek <> -1
@@ -114,7 +114,7 @@ Public Class frmExtractOptions
                     ' picker's MinDate. With "prior", header lines are therefore copied. With
                     ' "following", they are copied only when the cut-off equals MinDate and
                     ' cbEqual is checked.
-                    If blnSW2 = True Then
+                    If blnCopySwitch = True Then
                         otw.WriteLine(newrecord)
                     End If
                     ' Skipping to getNextrecord leaves both the switch and intCount unchanged.
@@ -125,7 +125,7 @@ Public Class frmExtractOptions
                     ' if not date i.e. any comment lines with characters in columns 1 to 10 then output and go to get next record
 
                     If Not IsNumeric(newrecord.Substring(0, 1)) Then
-                        If blnSW2 = True Then
+                        If blnCopySwitch = True Then
                             otw.WriteLine(newrecord)
                         End If
                         GoTo getNextrecord
@@ -140,7 +140,7 @@ Public Class frmExtractOptions
                         Catch
                             ' write the data for the extracted file record read (not a date in year-month-day construction)
                             ' rather than blank in the extracted file.
-                            If blnSW2 = True Then
+                            If blnCopySwitch = True Then
                                 otw.WriteLine(newrecord)
                             End If
                             GoTo getNextrecord
@@ -155,11 +155,11 @@ Public Class frmExtractOptions
 
                 ' = set copy switch based on record date value = 
 
-                blnSW2 = SetCopySwitchState(dtextractedFileDate, dtcutoffdate)
+                blnCopySwitch = SetCopySwitchState(dtextractedFileDate, dtcutoffdate)
 
                 ' = check if output file is to be updated =
 
-                If blnSW2 = True Then
+                If blnCopySwitch = True Then
                     otw.WriteLine(newrecord)
                     ' Only date lines are counted, so a run that copies only comments and markers
                     ' reports "No dates extracted."

@@ -6,7 +6,7 @@ Partial Public Class frmGenFinal
     Friend WithEvents lbl41 As System.Windows.Forms.Label
 
     Dim myLblDays As New Collection
-    Dim myobject As Label
+    Dim myLblDay As Label
 
     Private Sub lbl41_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbl41.Click
 
@@ -85,21 +85,21 @@ Partial Public Class frmGenFinal
     Private Sub btnGenerateList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGenerateList.Click
 
 
-        Dim myEOLErrCtrl As Boolean
+        Dim bNoErrors As Boolean
         Dim mySaveFileDialog1 As SaveFileDialog
         Dim sOutputFileName As String
         Dim fsFileStreamObject As System.IO.FileStream
         Dim swStreamWriterObject As System.IO.StreamWriter
         Dim iLoopCtr1 As Integer
         Dim iDay, iMonth, iYear As Integer
-        Dim sString1, sString2 As String
+        Dim sDate, sStamp As String
 
 
         sOutputFileName = ""
 
         ' This stays True unless writing the lines fails; it decides below whether the partial
         ' file is deleted.
-        myEOLErrCtrl = True
+        bNoErrors = True
 
         'Do the check to see if some choice(s) exist.  If so, then continue.  if not, then advise them and exit 
 
@@ -164,12 +164,12 @@ Partial Public Class frmGenFinal
 
                 ' The Begin and End lines share this one stamp, so the two markers in a file
                 ' always match.
-                sString2 = "** DateWhiz "
-                sString2 = sString2 & Date.Now.ToLongDateString
-                sString2 = sString2 & " " & Date.Now.ToLongTimeString
-                sString2 = sString2 & "  Generate "
+                sStamp = "** DateWhiz "
+                sStamp = sStamp & Date.Now.ToLongDateString
+                sStamp = sStamp & " " & Date.Now.ToLongTimeString
+                sStamp = sStamp & "  Generate "
 
-                swStreamWriterObject.WriteLine(sString2 & "  Begin")
+                swStreamWriterObject.WriteLine(sStamp & "  Begin")
 
 
                 ' Every slot of the array is written in stored order, so the dates come out
@@ -181,19 +181,19 @@ Partial Public Class frmGenFinal
                     iYear = ArrayForGenExclusions(iLoopCtr1).Year
 
                     ' For example, 7 March 2024 is written as 03/07/2024.
-                    sString1 = Format(iMonth, "00") & "/" & Format(iDay, "00") & "/" & Format(iYear, "0000")
+                    sDate = Format(iMonth, "00") & "/" & Format(iDay, "00") & "/" & Format(iYear, "0000")
 
-                    swStreamWriterObject.WriteLine(sString1)
+                    swStreamWriterObject.WriteLine(sDate)
 
                 Next
 
 
-                swStreamWriterObject.WriteLine(sString2 & "  End")
+                swStreamWriterObject.WriteLine(sStamp & "  End")
 
 
             Catch ex As Exception
                 OutputFileError(sOutputFileName, ex.Message)
-                myEOLErrCtrl = False
+                bNoErrors = False
                 Me.btnCancel.Focus()
             Finally
                 'Always close the stream writer object and terminate.
@@ -202,7 +202,7 @@ Partial Public Class frmGenFinal
 
             ' A failure part way through leaves a partial file, so it is deleted and no success
             ' message is shown.
-            If Not myEOLErrCtrl Then
+            If Not bNoErrors Then
 
                 Try
                     System.IO.File.Delete(sOutputFileName)
@@ -242,15 +242,15 @@ Partial Public Class frmGenFinal
         Try
             ' Only the days of the month now shown are cleared. Exclusions in other months stay in
             ' the array.
-            For Each myobject In myLblDays
-                If myobject.Text <> "" And myobject.Text <> "00" Then
-                    myLookUpDate = CDate("#" & Format(DatePart(DateInterval.Month, dtCurrentCalendarMonthYear), "00") & "/" & myobject.Text & "/" & Format(iYearToBeGenerated, "0000") & "#")
+            For Each myLblDay In myLblDays
+                If myLblDay.Text <> "" And myLblDay.Text <> "00" Then
+                    myLookUpDate = CDate("#" & Format(DatePart(DateInterval.Month, dtCurrentCalendarMonthYear), "00") & "/" & myLblDay.Text & "/" & Format(iYearToBeGenerated, "0000") & "#")
 
                     iIndexLocnOfArrayEntry = Array.BinarySearch(ArrayForGenExclusions, myLookUpDate)
                     ' Only days found in the array are deleted and reset to White.
                     If iIndexLocnOfArrayEntry >= 0 Then
                         DeleteFromArray(myLookUpDate)
-                        myobject.BackColor = Color.White
+                        myLblDay.BackColor = Color.White
                     End If
                 End If
 

@@ -91,13 +91,13 @@ Partial Public Class frmGenFinal
     Private Sub BuildCalendar(ByVal TheDate As Date)
 
         Dim sWeekDay As String
-        Dim iNbrOfDayLabels As Integer
+        Dim iDayNbr As Integer
         Dim iYear, iMonth As Integer
         Dim sLookUpDate As String
         Dim sCompiledDate As String
         Dim sMonth As String
         Dim dt As Date
-        Dim sKey As String
+        Dim sFirstOfMonthLongDate As String
         Dim iLastDayOfMonth As Integer
 
         Try
@@ -148,107 +148,107 @@ Partial Public Class frmGenFinal
             dt = CDate(sCompiledDate)
 
             '### Now obtain the weekday name for first day of month
-            sKey = dt.ToLongDateString
+            sFirstOfMonthLongDate = dt.ToLongDateString
 
             '### Using weekday name for day of month, process to print month
-            If sKey.StartsWith("Sun") Then
+            If sFirstOfMonthLongDate.StartsWith("Sun") Then
                 sWeekDay = "Sun"
                 ' The start value is the day number shown in the first label. Monday starts at 0
                 ' and Wednesday at -2, so for a Wednesday start the first three cells stay blank
                 ' and label 4 shows "01".
-                iNbrOfDayLabels = 1 'Actual day number is one
-                For Each myobject In myLblDays
-                    myobject.Text = Format(iNbrOfDayLabels, "00")
+                iDayNbr = 1 'Actual day number is one
+                For Each myLblDay In myLblDays
+                    myLblDay.Text = Format(iDayNbr, "00")
                     ' Labels past the last day are blanked. A 30-day month starting Sunday fills
                     ' labels 1 to 30, and labels 31 to 42 are left empty.
-                    If iNbrOfDayLabels > iLastDayOfMonth Then myobject.Text = ""
-                    iNbrOfDayLabels += 1
+                    If iDayNbr > iLastDayOfMonth Then myLblDay.Text = ""
+                    iDayNbr += 1
                 Next
 
-            ElseIf sKey.StartsWith("Mon") Then
+            ElseIf sFirstOfMonthLongDate.StartsWith("Mon") Then
 
                 sWeekDay = "Mon"
-                iNbrOfDayLabels = 0
-                For Each myobject In myLblDays
-                    myobject.Text = Format(iNbrOfDayLabels, "00")
-                    If iNbrOfDayLabels = 0 Then myobject.Text = ""
-                    If iNbrOfDayLabels > iLastDayOfMonth Then myobject.Text = ""
-                    iNbrOfDayLabels += 1
+                iDayNbr = 0
+                For Each myLblDay In myLblDays
+                    myLblDay.Text = Format(iDayNbr, "00")
+                    If iDayNbr = 0 Then myLblDay.Text = ""
+                    If iDayNbr > iLastDayOfMonth Then myLblDay.Text = ""
+                    iDayNbr += 1
                 Next
 
-            ElseIf sKey.StartsWith("Tue") Then
+            ElseIf sFirstOfMonthLongDate.StartsWith("Tue") Then
 
                 sWeekDay = "Tue"
-                iNbrOfDayLabels = -1
-                For Each myobject In myLblDays
-                    myobject.Text = Format(iNbrOfDayLabels, "00")
-                    If iNbrOfDayLabels < 1 Then myobject.Text = ""
-                    If iNbrOfDayLabels > iLastDayOfMonth Then myobject.Text = ""
-                    iNbrOfDayLabels += 1
+                iDayNbr = -1
+                For Each myLblDay In myLblDays
+                    myLblDay.Text = Format(iDayNbr, "00")
+                    If iDayNbr < 1 Then myLblDay.Text = ""
+                    If iDayNbr > iLastDayOfMonth Then myLblDay.Text = ""
+                    iDayNbr += 1
                 Next
 
-            ElseIf sKey.StartsWith("Wed") Then
+            ElseIf sFirstOfMonthLongDate.StartsWith("Wed") Then
 
                 sWeekDay = "Wed"
-                iNbrOfDayLabels = -2
-                For Each myobject In myLblDays
-                    myobject.Text = Format(iNbrOfDayLabels, "00")
-                    If iNbrOfDayLabels < 1 Then myobject.Text = ""
-                    If iNbrOfDayLabels > iLastDayOfMonth Then myobject.Text = ""
-                    iNbrOfDayLabels += 1
+                iDayNbr = -2
+                For Each myLblDay In myLblDays
+                    myLblDay.Text = Format(iDayNbr, "00")
+                    If iDayNbr < 1 Then myLblDay.Text = ""
+                    If iDayNbr > iLastDayOfMonth Then myLblDay.Text = ""
+                    iDayNbr += 1
                 Next
 
-            ElseIf sKey.StartsWith("Thu") Then
+            ElseIf sFirstOfMonthLongDate.StartsWith("Thu") Then
 
                 sWeekDay = "Thu"
-                iNbrOfDayLabels = -3
-                For Each myobject In myLblDays
-                    myobject.Text = Format(iNbrOfDayLabels, "00")
-                    If iNbrOfDayLabels < 1 Then myobject.Text = ""
-                    If iNbrOfDayLabels > iLastDayOfMonth Then myobject.Text = ""
-                    iNbrOfDayLabels += 1
+                iDayNbr = -3
+                For Each myLblDay In myLblDays
+                    myLblDay.Text = Format(iDayNbr, "00")
+                    If iDayNbr < 1 Then myLblDay.Text = ""
+                    If iDayNbr > iLastDayOfMonth Then myLblDay.Text = ""
+                    iDayNbr += 1
                 Next
 
-            ElseIf sKey.StartsWith("Fri") Then
+            ElseIf sFirstOfMonthLongDate.StartsWith("Fri") Then
 
                 sWeekDay = "Fri"
-                iNbrOfDayLabels = -4
-                For Each myobject In myLblDays
-                    myobject.Text = Format(iNbrOfDayLabels, "00")
-                    If iNbrOfDayLabels < 1 Then myobject.Text = ""
-                    If iNbrOfDayLabels > iLastDayOfMonth Then myobject.Text = ""
-                    iNbrOfDayLabels += 1
+                iDayNbr = -4
+                For Each myLblDay In myLblDays
+                    myLblDay.Text = Format(iDayNbr, "00")
+                    If iDayNbr < 1 Then myLblDay.Text = ""
+                    If iDayNbr > iLastDayOfMonth Then myLblDay.Text = ""
+                    iDayNbr += 1
                 Next
 
-            ElseIf sKey.StartsWith("Sat") Then
+            ElseIf sFirstOfMonthLongDate.StartsWith("Sat") Then
 
                 sWeekDay = "Sat"
-                iNbrOfDayLabels = -5
-                For Each myobject In myLblDays
-                    myobject.Text = Format(iNbrOfDayLabels, "00")
-                    If iNbrOfDayLabels < 1 Then myobject.Text = ""
-                    If iNbrOfDayLabels > iLastDayOfMonth Then myobject.Text = ""
-                    iNbrOfDayLabels += 1
+                iDayNbr = -5
+                For Each myLblDay In myLblDays
+                    myLblDay.Text = Format(iDayNbr, "00")
+                    If iDayNbr < 1 Then myLblDay.Text = ""
+                    If iDayNbr > iLastDayOfMonth Then myLblDay.Text = ""
+                    iDayNbr += 1
                 Next
 
             End If
 
             ' All labels are reset to white first, so aqua from the previous month never carries
             ' over to the new one.
-            For Each myobject In myLblDays
-                myobject.BackColor = System.Drawing.Color.White
+            For Each myLblDay In myLblDays
+                myLblDay.BackColor = System.Drawing.Color.White
             Next
 
             '### Derive last day of month and select cell in control array labels ###
-            iNbrOfDayLabels = 0
+            iDayNbr = 0
             ' The counter sticks at 36 while labels stay blank, so every blank cell from label 36
             ' onward turns black. Blank cells before label 36 stay white.
-            For Each myobject In myLblDays
-                iNbrOfDayLabels += 1
-                If iNbrOfDayLabels = 36 Then
-                    If myobject.Text = "" Then
-                        myobject.BackColor = Color.Black
-                        iNbrOfDayLabels = iNbrOfDayLabels - 1
+            For Each myLblDay In myLblDays
+                iDayNbr += 1
+                If iDayNbr = 36 Then
+                    If myLblDay.Text = "" Then
+                        myLblDay.BackColor = Color.Black
+                        iDayNbr = iDayNbr - 1
                     End If
                 End If
             Next
@@ -258,18 +258,18 @@ Partial Public Class frmGenFinal
             '### Next identify if any of these are on display for the calendar month and year
             ' being displayed, and highlight them
             If iNbrOfEntriesInExclusionListArray > 0 Then
-                For Each myobject In myLblDays
-                    If myobject.Text <> "" And myobject.Text <> "00" Then
-                        sLookUpDate = "#" & Format(iMonth, "00") & "/" & myobject.Text & "/" & _
+                For Each myLblDay In myLblDays
+                    If myLblDay.Text <> "" And myLblDay.Text <> "00" Then
+                        sLookUpDate = "#" & Format(iMonth, "00") & "/" & myLblDay.Text & "/" & _
                             Format(iYear, "0000") & "#"
                         myLookUpDate = CDate(sLookUpDate)
                         ' BinarySearch needs ArrayForGenExclusions sorted ascending.
                         ' InsertIntoArray keeps that order.
                         iIndexLocnOfArrayEntry = Array.BinarySearch(ArrayForGenExclusions, myLookUpDate)
                         If iIndexLocnOfArrayEntry < 0 Then
-                            myobject.BackColor = System.Drawing.Color.White
+                            myLblDay.BackColor = System.Drawing.Color.White
                         Else
-                            myobject.BackColor = System.Drawing.Color.Aqua
+                            myLblDay.BackColor = System.Drawing.Color.Aqua
                         End If
                     End If
                 Next

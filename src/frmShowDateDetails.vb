@@ -444,12 +444,12 @@ Public Class frmShowDateDetails
 
             iDOM = DatePart(DateInterval.Day, dtDerivedDateCalendar)
 
-            Dim lable As Label
-            For Each lable In myLblDays
-                If lable.Text <> "" And lable.Text <> "00" Then
-                    iLabelDay = CType(lable.Text, Integer)
+            Dim lblDay As Label
+            For Each lblDay In myLblDays
+                If lblDay.Text <> "" And lblDay.Text <> "00" Then
+                    iLabelDay = CType(lblDay.Text, Integer)
                     If iLabelDay = iDOM Then
-                        lable.BackColor = Color.Yellow
+                        lblDay.BackColor = Color.Yellow
                         ' Each day number occurs once in the grid, so the first match ends the
                         ' search.
                         Exit For
@@ -530,7 +530,7 @@ Public Class frmShowDateDetails
     Private Sub btnExclusionList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExclusionList.Click
 
         Dim iMonth As Integer
-        Dim iMOY As Integer
+        Dim iYear As Integer
         Dim strTheCalMonthYear As String
 
         Dim iLocation As Integer
@@ -539,9 +539,9 @@ Public Class frmShowDateDetails
         Dim iCountDays As Integer
         Dim blnAnyExclusionsToReport As Boolean = False
         Dim strWorkingDate As String
-        Dim iStartOfYear As Integer
+        Dim iEntryYear As Integer
         Dim lpJ As Integer
-        Dim intArraySearch As Integer
+        Dim iEntryMonth As Integer
 
         strTheCalMonthYear = ("Exclusion List dates for " & Trim(lblDerivedMonthAndYear.Text) & vbCrLf & vbCrLf & sExclusionListPathAndFilename) & vbCrLf & vbCrLf
 
@@ -551,7 +551,7 @@ Public Class frmShowDateDetails
                 Exit Sub
             End If
 
-            iMOY = DatePart(DateInterval.Year, dtCurrentCalendarMonthYear)
+            iYear = DatePart(DateInterval.Year, dtCurrentCalendarMonthYear)
             iMonth = DatePart(DateInterval.Month, dtCurrentCalendarMonthYear)
 
             ' ArrayofExclusionListDays is always sorted before FrmLoad is completed, therefore
@@ -563,19 +563,19 @@ Public Class frmShowDateDetails
             ' skipped, and the first later year or month ends the scan.
             For lpJ = 0 To ArrayOfExclusionListDays.Count - 1
 
-                iStartOfYear = DatePart(DateInterval.Year, ArrayOfExclusionListDays.Item(lpJ))
-                If iStartOfYear < iMOY Then
+                iEntryYear = DatePart(DateInterval.Year, ArrayOfExclusionListDays.Item(lpJ))
+                If iEntryYear < iYear Then
                     Continue For
                 End If
-                If iStartOfYear > iMOY Then
+                If iEntryYear > iYear Then
                     Exit For
                 End If
 
-                intArraySearch = DatePart(DateInterval.Month, ArrayOfExclusionListDays.Item(lpJ))
-                If intArraySearch < iMonth Then
+                iEntryMonth = DatePart(DateInterval.Month, ArrayOfExclusionListDays.Item(lpJ))
+                If iEntryMonth < iMonth Then
                     Continue For
                 End If
-                If intArraySearch > iMonth Then
+                If iEntryMonth > iMonth Then
                     Exit For
                 End If
 
