@@ -19,41 +19,39 @@ Public Class frmEditGetFilename
         ' Cleared first so a cancelled or failed pick never leaves an earlier name in place.
         sEditListFilename = ""
 
-        With ofdFile
-            Try
-                ofdFile = New OpenFileDialog
+        Try
+            ofdFile = New OpenFileDialog
 
-                ofdFile.Filter = "Exclusion Lists (*.txt)|*.txt|All Files (*.*)|*.*"
-                ofdFile.FilterIndex = 0
-                ofdFile.InitialDirectory = sLastDirectory1
-                ofdFile.ReadOnlyChecked = True
-                ofdFile.Title = "Find and select one Exclusion List file for editing."
-                ofdFile.Multiselect = False
+            ofdFile.Filter = "Exclusion Lists (*.txt)|*.txt|All Files (*.*)|*.*"
+            ofdFile.FilterIndex = 0
+            ofdFile.InitialDirectory = sLastDirectory1
+            ofdFile.ReadOnlyChecked = True
+            ofdFile.Title = "Find and select one Exclusion List file for editing."
+            ofdFile.Multiselect = False
 
-                If ofdFile.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            If ofdFile.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
-                    sEditListFilename = ofdFile.FileName
-                    ofdFile.Dispose()
-                    ofdFile = Nothing
+                sEditListFilename = ofdFile.FileName
+                ofdFile.Dispose()
+                ofdFile = Nothing
 
-                    ' The open and save dialogs share this directory, so each starts where the
-                    ' last one ended.
-                    sLastDirectory1 = IO.Path.GetDirectoryName(sEditListFilename)
+                ' The open and save dialogs share this directory, so each starts where the
+                ' last one ended.
+                sLastDirectory1 = IO.Path.GetDirectoryName(sEditListFilename)
 
-                Else
-                    sEditListFilename = ""
-                    ofdFile.Dispose()
-                    ofdFile = Nothing
-
-                    btnGetFilename.Focus()
-                End If
-
-            Catch ex As Exception
-                InputFileError(sEditListFilename, ex.Message)
+            Else
                 sEditListFilename = ""
+                ofdFile.Dispose()
+                ofdFile = Nothing
+
                 btnGetFilename.Focus()
-            End Try
-        End With
+            End If
+
+        Catch ex As Exception
+            InputFileError(sEditListFilename, ex.Message)
+            sEditListFilename = ""
+            btnGetFilename.Focus()
+        End Try
 
     End Sub
 
@@ -64,36 +62,34 @@ Public Class frmEditGetFilename
 
         sEditListSavename = ""
 
-        With sfdFile
-            Try
-                sfdFile = New SaveFileDialog
+        Try
+            sfdFile = New SaveFileDialog
 
-                sfdFile.Filter = "Exclusion Lists (*.txt)|*.txt|All Files (*.*)|*.*"
-                sfdFile.FilterIndex = 0
-                sfdFile.InitialDirectory = sLastDirectory1
-                sfdFile.Title = "Select/Enter exclusion list save filename."
+            sfdFile.Filter = "Exclusion Lists (*.txt)|*.txt|All Files (*.*)|*.*"
+            sfdFile.FilterIndex = 0
+            sfdFile.InitialDirectory = sLastDirectory1
+            sfdFile.Title = "Select/Enter exclusion list save filename."
 
-                If sfdFile.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            If sfdFile.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
-                    sEditListSavename = sfdFile.FileName
-                    sfdFile.Dispose()
-                    sfdFile = Nothing
+                sEditListSavename = sfdFile.FileName
+                sfdFile.Dispose()
+                sfdFile = Nothing
 
-                    sLastDirectory1 = IO.Path.GetDirectoryName(sEditListSavename)
-                Else
-                    sEditListSavename = ""
-                    sfdFile.Dispose()
-                    sfdFile = Nothing
-
-                    btnSave.Focus()
-                End If
-
-            Catch ex As Exception
-                OutputFileError(sEditListSavename, ex.Message)
+                sLastDirectory1 = IO.Path.GetDirectoryName(sEditListSavename)
+            Else
                 sEditListSavename = ""
+                sfdFile.Dispose()
+                sfdFile = Nothing
+
                 btnSave.Focus()
-            End Try
-        End With
+            End If
+
+        Catch ex As Exception
+            OutputFileError(sEditListSavename, ex.Message)
+            sEditListSavename = ""
+            btnSave.Focus()
+        End Try
 
 
     End Sub
