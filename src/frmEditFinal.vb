@@ -104,7 +104,6 @@ Partial Public Class frmEditFinal
         Dim iYearNbr As Integer
         Dim sMonthDayYearValue As String
         Dim dtDate As Date
-        Dim iLastDayLastMonthNbr As Integer
         Dim iDayNbr As Integer
         Dim sMonthAndYear As String
         Dim sTheDate As String
