@@ -121,7 +121,7 @@ Partial Public Class frmDateWhiz
         ' and 12/31/9998 are the DateTimePicker's own MinDate and MaxDate limits, and a value
         ' outside them would throw.
         Call SetDateBoundaryLow("#1/1/1753#")
-        Call setDateBoundaryHigh("#12/31/9998#")
+        Call SetDateBoundaryHigh("#12/31/9998#")
 
         ' Set after MinDate and MaxDate, so today's date is checked against the final range.
         Me.DateTimePickerS.Value = System.DateTime.Today
@@ -135,7 +135,7 @@ Partial Public Class frmDateWhiz
         Me.lblDateBoundaryLow.Text = modMiscellaneous.dtDateBoundaryLow.ToShortDateString
     End Sub
 
-    Private Sub setDateBoundaryHigh(ByVal HighDate As String)
+    Private Sub SetDateBoundaryHigh(ByVal HighDate As String)
         modMiscellaneous.dtDateBoundaryHigh = CDate(HighDate)
         Me.DateTimePickerS.MaxDate = modMiscellaneous.dtDateBoundaryHigh
         Me.lblDateBoundaryHigh.Text = modMiscellaneous.dtDateBoundaryHigh.ToShortDateString
@@ -352,7 +352,7 @@ Partial Public Class frmDateWhiz
             ' Unchecking restores the full range even while a list stays open, so the plain
             ' DateAdd path is never limited by the list.
             Call SetDateBoundaryLow("#1/1/1753#")
-            Call setDateBoundaryHigh("#12/31/9998#")
+            Call SetDateBoundaryHigh("#12/31/9998#")
         End If
 
 
@@ -1008,7 +1008,7 @@ Partial Public Class frmDateWhiz
             ' date.
             If FileLen(modMiscellaneous.sExclusionListPathAndFilename) < 10 Then
                 MsgBox("Exclusion list file length less than 10 characters." & vbCrLf & vbCrLf & _
-                        "  Check with system administrator.".Trim & vbCrLf & vbCrLf & _
+                        "Check with system administrator." & vbCrLf & vbCrLf & _
                         modMiscellaneous.sExclusionListPathAndFilename & vbCrLf & _
                         vbCrLf & "Exclusion List can not be processed and is not ""opened""", _
                         MsgBoxStyle.Information)
@@ -1297,7 +1297,7 @@ Partial Public Class frmDateWhiz
         Me.rbTypeYears.Enabled = True
 
         Call SetDateBoundaryLow("#1/1/1753#")
-        Call setDateBoundaryHigh("#12/31/9998#")
+        Call SetDateBoundaryHigh("#12/31/9998#")
 
     End Sub
 

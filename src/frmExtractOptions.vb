@@ -92,7 +92,7 @@ Public Class frmExtractOptions
             newrecordMarker = newrecordMarker & " " & System.DateTime.Now.ToLongTimeString()
             newrecordMarker = newrecordMarker & "  Extract "
             ' The Begin and End markers share one timestamp taken at the start of the run.
-            otw.WriteLine(newrecordMarker & " " & " Begin")
+            otw.WriteLine(newrecordMarker & "  Begin")
 
             ' = initially at beginning of list before any record is read, we need to set the copy switch blnCopySwitch =
 
@@ -174,7 +174,7 @@ getNextrecord:
             ' EOF list reached
 
             ' = create ** attrib record =
-            otw.WriteLine(newrecordMarker & " " & " End")
+            otw.WriteLine(newrecordMarker & "  End")
 
             ' = close the file streams to ensure last data from stream is flushed =
 
